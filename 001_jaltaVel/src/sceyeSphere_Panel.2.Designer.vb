@@ -1,0 +1,65 @@
+Partial Class sceyeSphere_Panel
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents PanelX7 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExitExport As System.Windows.Forms.Button
+    Friend WithEvents PanelX6 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExportList As System.Windows.Forms.Button
+    Friend WithEvents PanelX5 As System.Windows.Forms.Panel
+    Friend WithEvents PanelX4 As System.Windows.Forms.Panel
+    Friend WithEvents PanelX3 As System.Windows.Forms.Panel
+    Friend WithEvents PanelX2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelX1 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonTutorial As System.Windows.Forms.Button
+    Friend WithEvents TLP_ContrastBrightness As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelB1 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExitContrast As System.Windows.Forms.Button
+    Friend WithEvents PanelB2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelB3 As System.Windows.Forms.Panel
+    Friend WithEvents PanelB5 As System.Windows.Forms.Panel
+    Friend WithEvents PanelB7 As System.Windows.Forms.Panel
+    Friend WithEvents Sceye_BrightnessSlider As jaltaVel.sceye_VerticalSlider
+    Friend WithEvents Sceye_ContrastSlider As jaltaVel.sceye_VerticalSlider
+    Friend WithEvents ButtonAutoBrightness As System.Windows.Forms.Button
+    Friend WithEvents PanelS8 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonBookmode As System.Windows.Forms.Button
+    Friend WithEvents ButtonAutoContrast As System.Windows.Forms.Button
+    Friend WithEvents ButtonBrightnessMinus As System.Windows.Forms.Button
+    Friend WithEvents ButtonBrightnessPlus As System.Windows.Forms.Button
+    Friend WithEvents ButtonContrastMinus As System.Windows.Forms.Button
+    Friend WithEvents ButtonContrastPlus As System.Windows.Forms.Button
+    Friend WithEvents TLP_Edit As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelBK1 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExitEdit As System.Windows.Forms.Button
+    Friend WithEvents PanelBK2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelBK3 As System.Windows.Forms.Panel
+    Friend WithEvents PanelBK5 As System.Windows.Forms.Panel
+    Friend WithEvents TLP_Timedscan As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelT6 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExitTimedscan As System.Windows.Forms.Button
+    Friend WithEvents PanelT7 As System.Windows.Forms.Panel
+    Friend WithEvents PanelT8 As System.Windows.Forms.Panel
+    Friend WithEvents PanelT9 As System.Windows.Forms.Panel
+    Friend WithEvents Sceye_VerticalTimerTime As jaltaVel.sceye_VerticalSlider
+    Friend WithEvents PanelT10 As System.Windows.Forms.Panel
+    Friend WithEvents ProgressBarTimerTime As System.Windows.Forms.ProgressBar
+    Friend WithEvents TimedTimerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TimedScanText As System.Windows.Forms.TextBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents ToggleButtonAutoContrast As ToggleButton.ToggleButton
+    Friend WithEvents ToggleButtonAutoBrightness As ToggleButton.ToggleButton
+    Friend WithEvents ToggleButtonTimedScan As ToggleButton.ToggleButton
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents PanelBK4 As System.Windows.Forms.Panel
+    Friend WithEvents PanelBK6 As System.Windows.Forms.Panel
+
+End Class
