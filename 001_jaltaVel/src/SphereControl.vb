@@ -221,9 +221,9 @@ Public Class SphereControl
 
     Private Sub HandleRightSidebar(ByVal enable As Boolean) Handles mCmdSplit.EnableRightSidebar
         If enable = True Then
-            Me.TableLayoutPanel1.ColumnStyles(2).Width = 50
+            Me.TableLayoutPanel1.ColumnStyles(4).Width = 50
         Else
-            Me.TableLayoutPanel1.ColumnStyles(2).Width = 0
+            Me.TableLayoutPanel1.ColumnStyles(4).Width = 0
         End If
     End Sub
 
@@ -260,7 +260,7 @@ Public Class SphereControl
 
     Private Sub HandleSwitchToBookmode(ByRef supported As Boolean) Handles mCmdSplit.SwitchToBookmode
         ' Book mode is offered only when the connected device is A3.
-        If Not m3DPanel.isA3() Then
+        If m3DPanel.isA3() <> 1 Then
             supported = False
             Exit Sub
         End If
@@ -293,7 +293,7 @@ Public Class SphereControl
         mSceyeSpherePanel.Import()
     End Sub
 
-    Private Sub HandleNotify(ByVal notification As String)
+    Private Sub HandleNotify(ByVal notification As String) Handles mSceyeSpherePanel.SphereNotification
         RaiseEvent SphereNotify(notification)
     End Sub
 
@@ -305,7 +305,7 @@ Public Class SphereControl
 
         Try
             Dim l As List(Of String) = New List(Of String)()
-            Dim GuidA3 As String = m3DPanel.GetDocUidBegin()
+            m3DPanel.GetDocUidBegin()
             m3DPanel.FillDocGuidList(l)
             m3DPanel.RestartExportGeneralProgress()
             m3DPanel.ExportDocs(l)

@@ -86,7 +86,7 @@ Partial Public Class sceyeSphere_Panel
 
     Private Sub ButtonManualScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonManualScan.Click
         If Not mbClosing Then
-            RaiseEvent SendCmd("Sceye.Scan")
+            RaiseEvent SendCmd("Sceye.Scan.Manual")
         End If
     End Sub
 
@@ -294,7 +294,7 @@ Partial Public Class sceyeSphere_Panel
 
     End Sub
 
-    Private Sub ScanTimerTick()
+    Private Sub ScanTimerTick() Handles mScanTimerTime.Tick
         If Not mbClosing Then
             mCurrentTimedTime += mScanTimerTime.Interval
             ProgressBarTimerTime.Value = mCurrentTimedTime
@@ -576,7 +576,7 @@ Partial Public Class sceyeSphere_Panel
         Sceye_BrightnessSlider.SetSliderPosFromValue(iSliderPos)
         HandleSettingsSendValueChangeCmd("Sceye.Brightness", iSliderPos)
     End Sub
-    Private Sub BrightnessUpdateTimer_Tick()
+    Private Sub BrightnessUpdateTimer_Tick() Handles mBrightnessUpdateTimer.Tick
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod.Name & " 1")
         Dim strValue As String = ""
         Dim iValue As Integer = 0

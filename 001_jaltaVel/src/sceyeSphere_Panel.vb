@@ -64,7 +64,7 @@ Partial Public Class sceyeSphere_Panel
     ''' Carries the requested hot-folder state. The host decides whether the change actually
     ''' happens.
     ''' </summary>
-    Public Event ToggleHotFolder(ByVal Active As Boolean)
+    Public Event ToggleHotFolder As ToggleHotFolderEventHandler
 
     ''' <summary>
     ''' Auto lets the runtime pick the ANSI or Unicode SendMessage export. wParam and lParam are

@@ -76,6 +76,7 @@ Public Class sceye_BookmodeDlg
             ProgressBarBookTime.Value = 0
             Console.WriteLine("BookScan")
             Dim strValue As String = ""
+            RaiseEvent AquireValue("Sceye.Scan.State", strValue)
 
             If (strValue = "True") Then
 
