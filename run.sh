@@ -1,0 +1,42 @@
+#!/usr/bin/env bash
+# bash run.sh test  : installs what is missing, builds everything and runs all tests under Mono in Xvfb.
+# bash run.sh start : builds, then starts the example host (002) with the stand-ins in stubs/; type
+#                     commands such as basic.licence.demo.key on its standard input.
+set -euo pipefail
+cd "$(dirname "$0")"
+ROOT=$PWD
+need=""
+for p in mono-devel xvfb xauth libgdiplus; do dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"; done
+if [ -n "$need" ]; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+dotnet build SceyeSphere.sln -nologo -v q -clp:ErrorsOnly >&2
+
+# Everything a run writes (AppData, Mono's registry, exports) stays under RUN.
+RUN=${RUN:-$ROOT/out/run}
+rm -rf "$RUN" && mkdir -p "$RUN/AppData" "$RUN/registry"
+export MONO_IOMAP=all AppData=$RUN/AppData MONO_REGISTRY_PATH=$RUN/registry
+export DTWAIN_SOURCES=${DTWAIN_SOURCES:-$ROOT/stubs/DTWAIN/sources}
+# The camera stand-in is registered as its installer would; the licence server stand-in listens on
+# 127.0.0.1 while the run lasts.
+mono stubs/sceye_menucam2/bin/app/sceye-explorer.exe --register "$ROOT/stubs/sceye_menucam2/bin/sceye_menucam2/sceye_menucam2.dll"
+mono stubs/LicenceService/bin/LicenceService.exe > "$RUN/licence.log" 2>&1 &
+LICENCE_PID=$!
+trap 'kill $LICENCE_PID 2>/dev/null || true' EXIT
+
+case "${1:-test}" in
+  start)
+    if [ -n "${DISPLAY:-}" ]; then mono 002_My/src/bin/App.exe; else xvfb-run -a mono 002_My/src/bin/App.exe; fi
+    ;;
+  test)
+    RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+    set +e
+    xvfb-run -a mono "$RUNNER" tests/jaltaVel.Tests/bin/jaltaVel.Tests.dll -parallel none -noshadow -xml "$RUN/results.xml" | tee "$RUN/test.log"
+    rc=${PIPESTATUS[0]}
+    set -e
+    passed=$(grep -o ' passed="[0-9]*"' "$RUN/results.xml" | head -1 | tr -dc 0-9)
+    failed=$(grep -o ' failed="[0-9]*"' "$RUN/results.xml" | head -1 | tr -dc 0-9)
+    echo "${passed:-0} passed, ${failed:-0} failed"
+    exit $rc
+    ;;
+esac
