@@ -19,10 +19,10 @@ Namespace LandatorDBService
     ''' hand edits are overwritten when the web reference is updated from the service description.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetBundleActionListCompletedEventHandler(ByVal sender As Object, ByVal e As GetBundleActionListCompletedEventArgs)
+    Public Delegate Sub GetBundleActionListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetBundleActionListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetBundlePricesCompletedEventHandler(ByVal sender As Object, ByVal e As GetBundlePricesCompletedEventArgs)
+    Public Delegate Sub GetBundlePricesCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetBundlePricesCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GetCamSumsCompletedEventHandler(ByVal sender As Object, ByVal e As GetCamSumsCompletedEventArgs)
@@ -31,78 +31,78 @@ Namespace LandatorDBService
     Public Delegate Sub GetCamTypCompletedEventHandler(ByVal sender As Object, ByVal e As GetCamTypCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetCustomerSalesListCompletedEventHandler(ByVal sender As Object, ByVal e As GetCustomerSalesListCompletedEventArgs)
+    Public Delegate Sub GetCustomerSalesListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetCustomerSalesListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetDistributorListCompletedEventHandler(ByVal sender As Object, ByVal e As GetDistributorListCompletedEventArgs)
+    Public Delegate Sub GetDistributorListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetDistributorListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetDistributorPricesCompletedEventHandler(ByVal sender As Object, ByVal e As GetDistributorPricesCompletedEventArgs)
+    Public Delegate Sub GetDistributorPricesCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetDistributorPricesCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GetDistrubtorNameCompletedEventHandler(ByVal sender As Object, ByVal e As GetDistrubtorNameCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetExcatScanLicenceCountCompletedEventHandler(ByVal sender As Object, ByVal e As GetExcatScanLicenceCountCompletedEventArgs)
+    Public Delegate Sub GetExcatScanLicenceCountCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetExcatScanLicenceCountCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetHistoryListCompletedEventHandler(ByVal sender As Object, ByVal e As GetHistoryListCompletedEventArgs)
+    Public Delegate Sub GetHistoryListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetHistoryListCompletedEventArgs)
     
     ''' <summary>
     ''' This is a separate operation from GetInventurPartDataDetailsList below, with its own event
     ''' and argument type. A handler for one never receives the other's result.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetInventurPartDataDetailsList2CompletedEventHandler(ByVal sender As Object, ByVal e As GetInventurPartDataDetailsList2CompletedEventArgs)
+    Public Delegate Sub GetInventurPartDataDetailsList2CompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetInventurPartDataDetailsList2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetInventurPartDataDetailsListCompletedEventHandler(ByVal sender As Object, ByVal e As GetInventurPartDataDetailsListCompletedEventArgs)
+    Public Delegate Sub GetInventurPartDataDetailsListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetInventurPartDataDetailsListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetInventurPartDataListCompletedEventHandler(ByVal sender As Object, ByVal e As GetInventurPartDataListCompletedEventArgs)
+    Public Delegate Sub GetInventurPartDataListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetInventurPartDataListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetInventurPartGroupListCompletedEventHandler(ByVal sender As Object, ByVal e As GetInventurPartGroupListCompletedEventArgs)
+    Public Delegate Sub GetInventurPartGroupListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetInventurPartGroupListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLabelTextsCompletedEventHandler(ByVal sender As Object, ByVal e As GetLabelTextsCompletedEventArgs)
+    Public Delegate Sub GetLabelTextsCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLabelTextsCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLanguageListCompletedEventHandler(ByVal sender As Object, ByVal e As GetLanguageListCompletedEventArgs)
+    Public Delegate Sub GetLanguageListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLanguageListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLensVersionCompletedEventHandler(ByVal sender As Object, ByVal e As GetLensVersionCompletedEventArgs)
+    Public Delegate Sub GetLensVersionCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLensVersionCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLicenceCompletedEventHandler(ByVal sender As Object, ByVal e As GetLicenceCompletedEventArgs)
+    Public Delegate Sub GetLicenceCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLicenceCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLicenceDetailsCompletedEventHandler(ByVal sender As Object, ByVal e As GetLicenceDetailsCompletedEventArgs)
+    Public Delegate Sub GetLicenceDetailsCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLicenceDetailsCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLicenceInternCompletedEventHandler(ByVal sender As Object, ByVal e As GetLicenceInternCompletedEventArgs)
+    Public Delegate Sub GetLicenceInternCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLicenceInternCompletedEventArgs)
     
     ''' <summary>
     ''' GetLngFile and GetLngFileV2 are separate operations. Each completion arrives only through
     ''' its own delegate and argument type.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLngFileCompletedEventHandler(ByVal sender As Object, ByVal e As GetLngFileCompletedEventArgs)
+    Public Delegate Sub GetLngFileCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLngFileCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetLngFileV2CompletedEventHandler(ByVal sender As Object, ByVal e As GetLngFileV2CompletedEventArgs)
+    Public Delegate Sub GetLngFileV2CompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetLngFileV2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetNewTipIDsCompletedEventHandler(ByVal sender As Object, ByVal e As GetNewTipIDsCompletedEventArgs)
+    Public Delegate Sub GetNewTipIDsCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetNewTipIDsCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub BuyProductCompletedEventHandler(ByVal sender As Object, ByVal e As BuyProductCompletedEventArgs)
+    Public Delegate Sub BuyProductCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.BuyProductCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub ChangeCustomerCompletedEventHandler(ByVal sender As Object, ByVal e As ChangeCustomerCompletedEventArgs)
+    Public Delegate Sub ChangeCustomerCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.ChangeCustomerCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub CloseServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As CloseServiceCaseCompletedEventArgs)
+    Public Delegate Sub CloseServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.CloseServiceCaseCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub ChangeServiceCaseTypeCompletedEventHandler(ByVal sender As Object, ByVal e As ChangeServiceCaseTypeCompletedEventArgs)
@@ -112,10 +112,10 @@ Namespace LandatorDBService
     ''' own completion event and argument type.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub Check4LngUpdateCompletedEventHandler(ByVal sender As Object, ByVal e As Check4LngUpdateCompletedEventArgs)
+    Public Delegate Sub Check4LngUpdateCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.Check4LngUpdateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub Check4UpdateCompletedEventHandler(ByVal sender As Object, ByVal e As Check4UpdateCompletedEventArgs)
+    Public Delegate Sub Check4UpdateCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.Check4UpdateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub CloseServiceCaseAllCompletedEventHandler(ByVal sender As Object, ByVal e As CloseServiceCaseAllCompletedEventArgs)
@@ -125,22 +125,22 @@ Namespace LandatorDBService
     ''' attached to one is not called for the other.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub CreateLicenceCompletedEventHandler(ByVal sender As Object, ByVal e As CreateLicenceCompletedEventArgs)
+    Public Delegate Sub CreateLicenceCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.CreateLicenceCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub CreateLicencePdfplusCompletedEventHandler(ByVal sender As Object, ByVal e As CreateLicencePdfplusCompletedEventArgs)
+    Public Delegate Sub CreateLicencePdfplusCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.CreateLicencePdfplusCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub AddServiceCaseEventCompletedEventHandler(ByVal sender As Object, ByVal e As AddServiceCaseEventCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub CompleteBuyCompletedEventHandler(ByVal sender As Object, ByVal e As CompleteBuyCompletedEventArgs)
+    Public Delegate Sub CompleteBuyCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.CompleteBuyCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub CreateNewDeviceCompletedEventHandler(ByVal sender As Object, ByVal e As CreateNewDeviceCompletedEventArgs)
+    Public Delegate Sub CreateNewDeviceCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.CreateNewDeviceCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub Check4LngUpdateV2CompletedEventHandler(ByVal sender As Object, ByVal e As Check4LngUpdateV2CompletedEventArgs)
+    Public Delegate Sub Check4LngUpdateV2CompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.Check4LngUpdateV2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GenerateTranCompletedEventHandler(ByVal sender As Object, ByVal e As GenerateTranCompletedEventArgs)
@@ -149,12 +149,12 @@ Namespace LandatorDBService
     Public Delegate Sub DeleteImageInDbCompletedEventHandler(ByVal sender As Object, ByVal e As DeleteImageInDbCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetBookListCompletedEventHandler(ByVal sender As Object, ByVal e As GetBookListCompletedEventArgs)
+    Public Delegate Sub GetBookListCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.GetBookListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub DeleteImageTempDataCompletedEventHandler(ByVal sender As Object, ByVal e As DeleteImageTempDataCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub DeletePartBestandDataCompletedEventHandler(ByVal sender As Object, ByVal e As DeletePartBestandDataCompletedEventArgs)
+    Public Delegate Sub DeletePartBestandDataCompletedEventHandler(ByVal sender As Object, ByVal e As SceyeDBService.DeletePartBestandDataCompletedEventArgs)
     
 End Namespace

@@ -15,10 +15,10 @@ Namespace SceyeDBService
     ''' which analysis tools use to leave it out of their checks.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeListCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeListCompletedEventArgs)
+    Public Delegate Sub GetSceyeListCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeSearchListCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeSearchListCompletedEventArgs)
+    Public Delegate Sub GetSceyeSearchListCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorSearchListCompletedEventArgs)
     
     ''' <summary>
     ''' GetSceyeData, GetSceyeDataList and GetSceyeDataListAllCase are three separate completion
@@ -28,7 +28,7 @@ Namespace SceyeDBService
     Public Delegate Sub GetSceyeDataCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeDataCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeDataListCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeDataListCompletedEventArgs)
+    Public Delegate Sub GetSceyeDataListCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorDataListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub InsertHistoryCompletedEventHandler(ByVal sender As Object, ByVal e As InsertHistoryCompletedEventArgs)
@@ -39,13 +39,13 @@ Namespace SceyeDBService
     ''' the "2" call means changing the handler's parameter type as well.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeSearchList2CompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeSearchList2CompletedEventArgs)
+    Public Delegate Sub GetSceyeSearchList2CompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorSearchList2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeList2CompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeList2CompletedEventArgs)
+    Public Delegate Sub GetSceyeList2CompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorList2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetSceyeDataListAllCaseCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeDataListAllCaseCompletedEventArgs)
+    Public Delegate Sub GetSceyeDataListAllCaseCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetLandatorDataListAllCaseCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GetSceyeDetailsCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeDetailsCompletedEventArgs)
@@ -76,29 +76,29 @@ Namespace SceyeDBService
     Public Delegate Sub InsertPartBestandDataCompletedEventHandler(ByVal sender As Object, ByVal e As InsertPartBestandDataCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub IsCameraInDBCompletedEventHandler(ByVal sender As Object, ByVal e As IsCameraInDBCompletedEventArgs)
+    Public Delegate Sub IsCameraInDBCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.IsCameraInDBCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub OpenServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As OpenServiceCaseCompletedEventArgs)
+    Public Delegate Sub OpenServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.OpenServiceCaseCompletedEventArgs)
     
     ''' <summary>
     ''' GetServiceCaseDetailsSn and GetServiceCaseDetails are separate delegates. A handler attached
     ''' to one is never called when the other call completes.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceCaseDetailsSnCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceCaseDetailsSnCompletedEventArgs)
+    Public Delegate Sub GetServiceCaseDetailsSnCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceCaseDetailsSnCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceCaseDetailsCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceCaseDetailsCompletedEventArgs)
+    Public Delegate Sub GetServiceCaseDetailsCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceCaseDetailsCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub HasCameraServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As HasCameraServiceCaseCompletedEventArgs)
+    Public Delegate Sub HasCameraServiceCaseCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.HasCameraServiceCaseCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GetSceyeReadyPriceCompletedEventHandler(ByVal sender As Object, ByVal e As GetSceyeReadyPriceCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub UpdateImageDataCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateImageDataCompletedEventArgs)
+    Public Delegate Sub UpdateImageDataCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.UpdateImageDataCompletedEventArgs)
     
     ''' <summary>
     ''' SetPrimeLight0 and SetPrimeLight1 are distinct types even though their signatures look
@@ -122,10 +122,10 @@ Namespace SceyeDBService
     Public Delegate Sub SetLensVersion1CompletedEventHandler(ByVal sender As Object, ByVal e As SetLensVersion1CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub SetBookDateCompletedEventHandler(ByVal sender As Object, ByVal e As SetBookDateCompletedEventArgs)
+    Public Delegate Sub SetBookDateCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.SetBookDateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceCaseTextCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceCaseTextCompletedEventArgs)
+    Public Delegate Sub GetServiceCaseTextCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceCaseTextCompletedEventArgs)
     
     ''' <summary>
     ''' GetTipTextV2 carries GetTipTextV2CompletedEventArgs. A handler typed against
@@ -135,10 +135,10 @@ Namespace SceyeDBService
     Public Delegate Sub GetTipTextV2CompletedEventHandler(ByVal sender As Object, ByVal e As GetTipTextV2CompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceCaseEinDateCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceCaseEinDateCompletedEventArgs)
+    Public Delegate Sub GetServiceCaseEinDateCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceCaseEinDateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceCaseLastStateCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceCaseLastStateCompletedEventArgs)
+    Public Delegate Sub GetServiceCaseLastStateCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceCaseLastStateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub UpdatePartBestandCompletedEventHandler(ByVal sender As Object, ByVal e As UpdatePartBestandCompletedEventArgs)
@@ -170,17 +170,17 @@ Namespace SceyeDBService
     Public Delegate Sub SetOrderCamListOrderFinishedDateCompletedEventHandler(ByVal sender As Object, ByVal e As SetOrderCamListOrderFinishedDateCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetServiceTextListCompletedEventHandler(ByVal sender As Object, ByVal e As GetServiceTextListCompletedEventArgs)
+    Public Delegate Sub GetServiceTextListCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetServiceTextListCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub GetOpenServiceListCompletedEventHandler(ByVal sender As Object, ByVal e As GetOpenServiceListCompletedEventArgs)
+    Public Delegate Sub GetOpenServiceListCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.GetOpenServiceListCompletedEventArgs)
     
     ''' <summary>
     ''' SaveImageInDb and UpdateImageData have separate completion types. Attaching a handler to one
     ''' does not report completion of the other.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub SaveImageInDbCompletedEventHandler(ByVal sender As Object, ByVal e As SaveImageInDbCompletedEventArgs)
+    Public Delegate Sub SaveImageInDbCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.SaveImageInDbCompletedEventArgs)
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
     Public Delegate Sub GetSNrSuggestionCompletedEventHandler(ByVal sender As Object, ByVal e As GetSNrSuggestionCompletedEventArgs)
@@ -210,6 +210,6 @@ Namespace SceyeDBService
     ''' exactly. Option Strict Off does not allow a handler with a different e type to be attached.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929")>  _
-    Public Delegate Sub SetCamIstTypCompletedEventHandler(ByVal sender As Object, ByVal e As SetCamIstTypCompletedEventArgs)
+    Public Delegate Sub SetCamIstTypCompletedEventHandler(ByVal sender As Object, ByVal e As LandatorDBService.SetCamIstTypCompletedEventArgs)
     
 End Namespace
