@@ -13,14 +13,15 @@ fi
 dotnet build SceyeSphere.sln -nologo -v q -clp:ErrorsOnly >&2
 
 # Everything a run writes (AppData, Mono's registry, exports) stays under RUN.
+RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 RUN=${RUN:-$ROOT/out/run}
-rm -rf "$RUN" && mkdir -p "$RUN/AppData" "$RUN/registry"
-export MONO_IOMAP=all AppData=$RUN/AppData MONO_REGISTRY_PATH=$RUN/registry
+rm -rf "$RUN" && mkdir -p "$RUN/AppData" "$RUN/registry" "$RUN/home"
+export MONO_IOMAP=all AppData=$RUN/AppData MONO_REGISTRY_PATH=$RUN/registry HOME=$RUN/home
 export DTWAIN_SOURCES=${DTWAIN_SOURCES:-$ROOT/stubs/DTWAIN/sources}
 # The camera stand-in is registered as its installer would; the licence server stand-in listens on
 # 127.0.0.1 while the run lasts.
 mono stubs/sceye_menucam2/bin/app/sceye-explorer.exe --register "$ROOT/stubs/sceye_menucam2/bin/sceye_menucam2/sceye_menucam2.dll"
-mono stubs/LicenceService/bin/LicenceService.exe > "$RUN/licence.log" 2>&1 &
+mono stubs/LicenceService/bin/LicenceService.exe &
 LICENCE_PID=$!
 trap 'kill $LICENCE_PID 2>/dev/null || true' EXIT
 
@@ -29,7 +30,6 @@ case "${1:-test}" in
     if [ -n "${DISPLAY:-}" ]; then mono 002_My/src/bin/App.exe; else xvfb-run -a mono 002_My/src/bin/App.exe; fi
     ;;
   test)
-    RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
     set +e
     xvfb-run -a mono "$RUNNER" tests/jaltaVel.Tests/bin/jaltaVel.Tests.dll -parallel none -noshadow -xml "$RUN/results.xml" | tee "$RUN/test.log"
     rc=${PIPESTATUS[0]}
