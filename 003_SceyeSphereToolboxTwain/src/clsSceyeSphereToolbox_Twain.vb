@@ -252,7 +252,7 @@ Public Class clsSceyeSphereToolbox_Twain
                             bmpio = New ClsDibToBitmap.ClassDibConvert
                             bmpio.Convert(pBuf, bm)
 
-                            bm.Save(m_strHotfolderPath + "\" + GenerateFilename(dNow, aPage))
+                            bm.Save(Path.GetFullPath(m_strHotfolderPath + "\" + GenerateFilename(dNow, aPage)))
 
                             aPage += 1
 
