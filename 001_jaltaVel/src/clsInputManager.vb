@@ -1,5 +1,5 @@
 Imports WindowsPointer
-Imports LandatorSphereNet
+Imports SceyeSphereNet
 
 ''' <summary>
 ''' This is an application-wide message filter. Once Activate registers it, every message posted to
@@ -9,8 +9,8 @@ Imports LandatorSphereNet
 Public Class clsInputManager
     Implements System.Windows.Forms.IMessageFilter
 
-    Dim mLandatorSphere As clsLandatorSphere
-    Private mLog As New clsLandatorLogging("landator_clsKeyboardManager")
+    Dim mLandatorSphere As clsSceyeSphere
+    Private mLog As New clsSceyeLogging("landator_clsKeyboardManager")
     Public Event KeyDown(ByVal key As System.Windows.Forms.Keys)
     Public Event MouseUp()
     Public Event MouseDown()
@@ -57,7 +57,7 @@ Public Class clsInputManager
     Dim mCtrlDown As Boolean
     Dim mShiftDown As Boolean
 
-        Public Sub New(ByRef LandatorSphere As clsLandatorSphere)
+        Public Sub New(ByRef LandatorSphere As clsSceyeSphere)
 
             mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name)
 

@@ -645,7 +645,7 @@ Public Class sceyeSphere_3D_Panel
         ' This scans the export job slots and records in startIndex the slot whose document uid
         ' matches the marked document. Within one pass the query runs once for slot i and once for
         ' slot i + 1, and the scan stops when either call fails.
-        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportProgressPercent, exportPageIndex, exportPageCount, nextIndex, strOutputFilename) = 0)
+        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename) = 0)
 
             Console.WriteLine("docUid: " & docGuid)
             Console.WriteLine("exportCurrentPageIndex: " & exportPageIndex & " exportPageCount: " & exportPageCount)
@@ -662,7 +662,7 @@ Public Class sceyeSphere_3D_Panel
             lastEndIndex = nextIndex
 
             i = i + 1
-            retVal = mSceyeSphere.GetExportProgress(i, strDocUid, exportProgressPercent, exportPageIndex, exportPageCount, nextIndex, strOutputFilename)
+            retVal = mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
 
             If retVal < 0 Then
                 Exit While
@@ -687,7 +687,7 @@ Public Class sceyeSphere_3D_Panel
             ' the caller.
             While Not exportPageIndex >= exportPageCount
 
-                mSceyeSphere.GetExportProgress(startIndex, strDocUid, exportProgressPercent, exportPageIndex, exportPageCount, nextIndex, strOutputFilename)
+                mSceyeSphere.GetExportProgress(startIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
                 System.Threading.Thread.Sleep(100)
 
             End While
@@ -1563,7 +1563,7 @@ Public Class sceyeSphere_3D_Panel
         Dim sumExportJobs As Integer = 0
         Dim sumFinishedExportJobs As Integer = 0
 
-        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportProgressPercent, exportPageIndex, exportPageCount, nextIndex, strOutputFilename) >= 0)
+        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename) >= 0)
 
             i = i + 1
             sumExportJobs = sumExportJobs + 1
