@@ -10,7 +10,7 @@ for p in mono-devel xvfb xauth libgdiplus; do dpkg -s "$p" >/dev/null 2>&1 || ne
 if [ -n "$need" ]; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
-dotnet build SceyeSphere.sln -nologo -v q -clp:ErrorsOnly >&2
+dotnet build SceyeSphere.slnx -nologo -v q -clp:ErrorsOnly >&2
 
 # Everything a run writes (AppData, Mono's registry, exports) stays under RUN.
 RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)

@@ -13,8 +13,13 @@ Module App
         mForm = New Form() With {.Text = "SphereControl host", .Width = 1024, .Height = 700}
         mSphere = New jaltaVel.SphereControl() With {.Dock = DockStyle.Fill}
         mForm.Controls.Add(mSphere)
-        AddHandler mForm.Shown, Sub() New Threading.Thread(AddressOf ReadInput) With {.IsBackground = True}.Start()
+        AddHandler mForm.Shown, AddressOf StartReading
         Application.Run(mForm)
+    End Sub
+
+    Private Sub StartReading(ByVal sender As Object, ByVal e As EventArgs)
+        Dim reader As New Threading.Thread(AddressOf ReadInput) With {.IsBackground = True}
+        reader.Start()
     End Sub
 
     Private Sub ReadInput()
