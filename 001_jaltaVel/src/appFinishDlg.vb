@@ -1,0 +1,3 @@
+Public Class appFinishDlg
+
+End Class
