@@ -792,7 +792,7 @@ Public Class clsCommandSplit
                         m3DPanel.SetExternalTouchEnable(False)
                         Return 0
                     Case "state"
-                        Dim state As Boolean = False
+                        Dim state As Boolean = m3DPanel.GetExternalTouchEnabled()
                         If state Then
                             AnswerID = 1
                         Else
