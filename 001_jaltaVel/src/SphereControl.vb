@@ -798,6 +798,7 @@ Public Class SphereControl
         End While
 
 
+        FinishTimer.Stop()
         mFinishDlg.Hide()
 
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " 1")

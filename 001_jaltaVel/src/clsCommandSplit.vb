@@ -132,6 +132,7 @@ Public Class clsCommandSplit
                         End If
 
                         AnswerString = srcLst
+                        Return 0
                     Case "set"
                         ' The source name is the fourth word exactly as received. Without it, -3
                         ' is returned.
@@ -152,8 +153,10 @@ Public Class clsCommandSplit
         Select Case cmdArr(1)
             Case "on"
                 m3DPanel.StartHotFolder()
+                Return 0
             Case "off"
                 m3DPanel.StopHotFolder()
+                Return 0
             Case "set"
                 If cmdArr.Length < 3 Then Return -3
                 ' The same raw third word is both stored as the global setting and sent to the
@@ -532,6 +535,7 @@ Public Class clsCommandSplit
                 Return 0
             Case "paste"
                 m3DPanel.AddCommand("PasteFromClippboard")
+                Return 0
             Case "delete"
                 m3DPanel.AddCommand("DeleteSelectedTry")
                 Return 0
@@ -769,7 +773,7 @@ Public Class clsCommandSplit
                 End Select
             Case "paste"
                 m3DPanel.AddCommand("PasteFromClippboard")
-
+                Return 0
 
             Case "delete"
                 m3DPanel.AddCommand("DeleteSelectedPage")

@@ -35,8 +35,12 @@ Module App
     Private Sub SendLine(ByVal cmd As String)
         Dim answerId As Integer = 0
         Dim answerString As String = ""
-        Dim ret As Integer = mSphere.SendCmd(cmd, answerId, answerString)
-        Console.WriteLine("answer: {0} {1} {2} {3}", cmd, ret, answerId, answerString)
+        Try
+            Dim ret As Integer = mSphere.SendCmd(cmd, answerId, answerString)
+            Console.WriteLine("answer: {0} {1} {2} {3}", cmd, ret, answerId, answerString)
+        Catch ex As Exception
+            Console.WriteLine("answer: {0} {1}: {2}", cmd, ex.GetType().Name, ex.Message)
+        End Try
     End Sub
 
     Private Sub mSphere_SphereNotify(ByVal notification As String) Handles mSphere.SphereNotify
