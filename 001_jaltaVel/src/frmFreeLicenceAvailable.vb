@@ -4,7 +4,7 @@ Public Class frmFreeLicenceAvailable
         ' Zeroed so that a later close does not wait out the countdown.
         m_SecondsToActivateSkipButton = 0
         m_bRegister = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private m_SecondsToActivateSkipButton As Long
@@ -41,7 +41,7 @@ Public Class frmFreeLicenceAvailable
     Public m_bRegister As Boolean
     Private Sub Button_Skip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Skip.Click
         m_bRegister = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub m_tmrSkip_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_tmrSkip.Tick

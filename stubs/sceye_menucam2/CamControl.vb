@@ -225,7 +225,7 @@ Public Class CamControl
 
     Public Function GetSerialNumberString() As String
         Log("GetSerialNumberString")
-        Return "CAM-A" & If(mA3, 3, 4) & "-" & SERIAL.ToString("0000-0000")
+        Return "SC_511_" & SERIAL.ToString("0000_0000")
     End Function
 
     Public Function GetLastConnectedSerialNumber() As Integer
@@ -235,7 +235,7 @@ Public Class CamControl
 
     Public Function GetLastConnectedSerialNumberString() As String
         Log("GetLastConnectedSerialNumberString")
-        Return "CAM-A" & If(mA3, 3, 4) & "-" & SERIAL.ToString("0000-0000")
+        Return "SC_511_" & SERIAL.ToString("0000_0000")
     End Function
 
     Public Sub GetCameraDetails(ByRef P_ID As Integer, ByRef firmware As Integer, ByRef serialnumber As Integer)

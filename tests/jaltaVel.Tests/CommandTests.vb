@@ -133,7 +133,7 @@ Public Class CommandTests
             Assert.Equal(1, Id(h, "sceye.connected"))
             Assert.Equal("A4", h.Send("sceye.type"))
             Assert.Equal(1, Id(h, "sceye.armstatus"))
-            Assert.Equal("CAM-A4-3141-5926", h.Send("sceye.snr"))
+            Assert.Equal("SC_511_3141_5926", h.Send("sceye.snr"))
         End Using
     End Sub
 
