@@ -30,13 +30,16 @@ case "${1:-test}" in
     if [ -n "${DISPLAY:-}" ]; then mono 002_My/src/bin/App.exe; else xvfb-run -a mono 002_My/src/bin/App.exe; fi
     ;;
   test)
-    set +e
-    xvfb-run -a mono "$RUNNER" tests/jaltaVel.Tests/bin/jaltaVel.Tests.dll -parallel none -noshadow -xml "$RUN/results.xml" | tee "$RUN/test.log"
-    rc=${PIPESTATUS[0]}
-    set -e
-    passed=$(grep -o ' passed="[0-9]*"' "$RUN/results.xml" | head -1 | tr -dc 0-9)
-    failed=$(grep -o ' failed="[0-9]*"' "$RUN/results.xml" | head -1 | tr -dc 0-9)
-    echo "${passed:-0} passed, ${failed:-0} failed"
-    exit $rc
+    # A runner that hangs on its way out (seen once under Mono) is ended a minute after it wrote its
+    # results, or at the time limit; the results file decides.
+    (while [ ! -s "$RUN/results.xml" ]; do sleep 5; done; sleep 60; pkill -f "^mono .*$RUN/results.xml") &
+    WATCH_PID=$!
+    trap 'kill $LICENCE_PID $WATCH_PID 2>/dev/null || true' EXIT
+    xvfb-run -a timeout -k 10 "${TEST_TIMEOUT:-1800}" mono "$RUNNER" tests/jaltaVel.Tests/bin/jaltaVel.Tests.dll \
+      -parallel none -noshadow -appdomains denied -xml "$RUN/results.xml" | tee "$RUN/test.log" || true
+    passed=$(grep -o ' passed="[0-9]*"' "$RUN/results.xml" 2>/dev/null | head -1 | tr -dc 0-9)
+    failed=$(grep -o ' failed="[0-9]*"' "$RUN/results.xml" 2>/dev/null | head -1 | tr -dc 0-9)
+    echo "${passed:-0} passed, ${failed:-1} failed"
+    [ "${failed:-1}" = 0 ] && [ "${passed:-0}" -gt 0 ]
     ;;
 esac
