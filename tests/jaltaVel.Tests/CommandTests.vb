@@ -4,27 +4,11 @@
 ''' </summary>
 Public Class CommandTests
 
-    ''' <summary>A started session; the camera stand-in reads SCEYE_CAMERA_A3 when the licence command creates it.</summary>
-    Private Shared Function Start(Optional ByVal a3 As Boolean = False) As Host
-        Dim old As String = Environment.GetEnvironmentVariable("SCEYE_CAMERA_A3")
-        Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", If(a3, "1", "0"))
-        Try
-            Return New Host()
-        Finally
-            Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", old)
-        End Try
-    End Function
-
     ''' <summary>Sends cmd and returns what the engine and camera stand-ins printed meanwhile.</summary>
     Private Shared Function Said(ByVal h As Host, ByVal cmd As String, Optional ByRef answer As String = Nothing) As String
-        Dim w As New IO.StringWriter(), o As IO.TextWriter = Console.Out
-        Console.SetOut(w)
-        Try
-            answer = h.Send(cmd)
-        Finally
-            Console.SetOut(o)
-        End Try
-        Return w.ToString()
+        Dim a As String = Nothing
+        Said = Host.Capture(Sub() a = h.Send(cmd))
+        answer = a
     End Function
 
     Private Shared Function Id(ByVal h As Host, ByVal cmd As String) As Integer
@@ -45,7 +29,7 @@ Public Class CommandTests
     <InlineData("light")>
     <InlineData("textfilter")>
     Public Sub SwitchReadsBackFromTheCamera(ByVal word As String)
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Equal(0, Rc(h, "sceye." & word & ".on"))
             Assert.Equal(1, Id(h, "sceye." & word & ".state"))
             Assert.Equal(0, Rc(h, "sceye." & word & ".off"))
@@ -58,7 +42,7 @@ Public Class CommandTests
     <InlineData("colormode", "greyscale bw colour")>
     <InlineData("autocrop", "intellicrop on off")>
     Public Sub ModeReadsBackTheWordSet(ByVal group As String, ByVal words As String)
-        Using h = Start()
+        Using h = Host.Start()
             For Each w In words.Split(" "c)
                 Assert.Equal(0, Rc(h, "sceye." & group & "." & w))
                 Assert.Equal(w, h.Send("sceye." & group & ".getvalue"))
@@ -69,13 +53,13 @@ Public Class CommandTests
     ' Job 6: 100..300 dpi everywhere, 400 dpi only on A3.
     <Fact>
     Public Sub ResolutionAllows400dpiOnlyOnA3()
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Equal(0, Rc(h, "sceye.resolution.200dpi"))
             Assert.Equal("not supported", h.Send("sceye.resolution.400dpi"))
             Assert.Equal(-1, h.Returned)
             Assert.Equal(200, Id(h, "sceye.resolution.getvalue"))
         End Using
-        Using h = Start(True)
+        Using h = Host.Start(True)
             Assert.Equal("A3", h.Send("sceye.type"))
             Assert.Equal("done", h.Send("sceye.resolution.400dpi"))
             Assert.Equal(400, Id(h, "sceye.resolution.getvalue"))
@@ -85,12 +69,12 @@ Public Class CommandTests
     ' Job 9: rotation is refused on A4 and reaches the camera on A3.
     <Fact>
     Public Sub RotationOnlyOnA3()
-        Using h = Start()
+        Using h = Host.Start()
             For Each w In {"left", "right", "landscape"}
                 Assert.Equal("not supported", h.Send("sceye.rotation." & w))
             Next
         End Using
-        Using h = Start(True)
+        Using h = Host.Start(True)
             Dim answer As String = Nothing
             Assert.Contains("camera: SetSpecialFeatures(300, 1)", Said(h, "sceye.rotation.right", answer))
             Assert.Equal("done", answer)
@@ -102,7 +86,7 @@ Public Class CommandTests
     ' Job 10: auto on/off reach the camera; setvalue accepts 0..27, else -3.
     <Fact>
     Public Sub BrightnessAutoAndRange()
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Contains("camera: SetBrightness(65536)", Said(h, "sceye.brightness.auto.on"))
             Assert.Matches("camera: SetBrightness\(\d{1,2}\)", Said(h, "sceye.brightness.auto.off"))
             Assert.Equal(0, Rc(h, "sceye.brightness.setvalue.27"))
@@ -117,7 +101,7 @@ Public Class CommandTests
     ' Job 11: setvalue accepts 0..100, else -3; auto on/off set the camera's contrast to 20.
     <Fact>
     Public Sub ContrastAutoAndRange()
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Equal(0, Rc(h, "sceye.contrast.setvalue.100"))
             Assert.Equal(-3, Rc(h, "sceye.contrast.setvalue.101"))
             Assert.Equal(100, Id(h, "sceye.contrast.getvalue"))
@@ -129,7 +113,7 @@ Public Class CommandTests
     ' Job 12: connection, type, arm status (the camera's open arm 0 reads as 1) and serial number.
     <Fact>
     Public Sub CameraStatus()
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Equal(1, Id(h, "sceye.connected"))
             Assert.Equal("A4", h.Send("sceye.type"))
             Assert.Equal(1, Id(h, "sceye.armstatus"))
@@ -141,7 +125,7 @@ Public Class CommandTests
     ' book mode only on A3.
     <Fact>
     Public Sub ScanModes()
-        Using h = Start()
+        Using h = Host.Start()
             Assert.Contains("engine: SetIntSetting(Sceye.AutoScan, 0)", Said(h, "sceye.mode.manual"))
             Dim answer As String = Nothing
             Assert.DoesNotContain("Sceye.AutoScan, 1", Said(h, "sceye.mode.autoscan", answer))
@@ -152,7 +136,7 @@ Public Class CommandTests
             Assert.Equal("not supported", h.Send("sceye.mode.bookmode"))
             Assert.Equal(-1, h.Returned)
         End Using
-        Using h = Start(True)
+        Using h = Host.Start(True)
             Dim answer As String = Nothing
             Assert.Contains("camera: SetSpecialFeatures(13, 1)", Said(h, "sceye.mode.bookmode", answer))
             Assert.Equal("done", answer)
@@ -162,7 +146,7 @@ Public Class CommandTests
     ' Job 15: each direction becomes its engine command.
     <Fact>
     Public Sub NavigationReachesTheEngine()
-        Using h = Start()
+        Using h = Host.Start()
             For Each p In {"left SelectPrev", "right SelectNext", "up SelectPrevDoc", "down SelectNextDoc"}
                 Dim w = p.Split(" "c)
                 Assert.Contains("engine: AddCommand(" & w(1) & ")", Said(h, "basic.nav." & w(0)))
@@ -174,7 +158,7 @@ Public Class CommandTests
     ' Job 18: left sizes the settings column 0; right sizes only the zoom column 4, the 3D view keeps its percent column 2.
     <Fact>
     Public Sub SidebarsShowAndHide()
-        Using h = Start()
+        Using h = Host.Start()
             Dim cols = h.Sphere.Controls.OfType(Of TableLayoutPanel)().Single().ColumnStyles
             h.Send("basic.sidebar.left.hide")
             Assert.Equal(0, cols(0).Width)
@@ -192,7 +176,7 @@ Public Class CommandTests
     ' Job 28: activate/deactivate switch the 3D panel's external touch; state answers.
     <Fact>
     Public Sub TouchActivateDeactivate()
-        Using h = Start()
+        Using h = Host.Start()
             Dim panel = CType(Host.Field(h.Sphere, "_m3DPanel"), jaltaVel.sceyeSphere_3D_Panel)
             Assert.Equal(0, Rc(h, "touch.3d.deactivate"))
             Assert.False(panel.GetExternalTouchEnabled())
@@ -207,7 +191,7 @@ Public Class CommandTests
     ' missing or unparsable values give -3, but nav and sidebar answer -1 when short.
     <Fact>
     Public Sub UnknownWordsAndMissingValues()
-        Using h = Start()
+        Using h = Host.Start()
             Dim i As Integer = 7
             h.Send("foo.bar", i)
             Assert.Equal(-1, h.Returned)

@@ -54,23 +54,12 @@ Public Class DocumentTests
                       Sub(f) CType(Find(f, "Button_Skip"), Button).PerformClick())
     End Function
 
-    Private Shared Function Capture(ByVal act As Action) As String
-        Dim old = Console.Out, sw As New StringWriter()
-        Console.SetOut(sw)
-        Try
-            act()
-        Finally
-            Console.SetOut(old)
-        End Try
-        Return sw.ToString()
-    End Function
-
     ''' <summary>Sends each command; gives "return:engine calls" per command (an exception by its type name).</summary>
     Private Shared Function Calls(ByVal h As Host, ByVal cmds As String) As String
         Return String.Join(" ", cmds.Split(" "c).Select(
             Function(c)
                 Dim r As String = Nothing
-                Dim o = Capture(Sub()
+                Dim o = Host.Capture(Sub()
                                     Try
                                         h.Send(c)
                                         r = CStr(h.Returned)
@@ -109,7 +98,7 @@ Public Class DocumentTests
             Export(h, dir, "RButton_Pdf")
             Assert.Empty(Directory.GetFiles(dir)) ' still exporting
             Dim dlg = CType(Host.Field(h.Sphere, "_mFinishDlg"), Form)
-            Dim log = Capture(Sub() h.Send("basic.deinit"))
+            Dim log = Host.Capture(Sub() h.Send("basic.deinit"))
             Assert.Equal(0, h.Returned)
             Assert.Contains("engine: ToogleHotFolder(False)", log)
             Assert.Contains("engine: SetStringValue(HotFolderShutDown, 1)", log)
@@ -273,7 +262,7 @@ Public Class DocumentTests
             Assert.Equal(0, h.Returned)
             Dim before = Directory.GetFiles(twain, "*.png").Length
             Dim n = Docs(h)
-            Dim log = Capture(Sub() Assert.Equal("", h.Send("twain.source.acquire", id)))
+            Dim log = Host.Capture(Sub() Assert.Equal("", h.Send("twain.source.acquire", id)))
             Assert.Contains("twain: DTWAIN_SelectSourceByNameW(B)", log)
             Assert.Equal(before + 1, Directory.GetFiles(twain, "*.png").Length)
             Assert.True(Host.WaitFor(Function() Docs(h) = n + 1))
@@ -296,11 +285,11 @@ Public Class DocumentTests
         Dim dir = NewDir("hot")
         Using h As New Host()
             Assert.Equal("0:SetGlobalStringSetting(HotFolder|Path, " & dir & "),SetHotFolderPath(" & dir & ")", Calls(h, "hotfolder.set." & dir))
-            Assert.Contains("engine: ToogleHotFolder(True)", Capture(Sub() h.Send("hotfolder.on")))
+            Assert.Contains("engine: ToogleHotFolder(True)", Host.Capture(Sub() h.Send("hotfolder.on")))
             Png(Path.Combine(dir, "dropped.png"))
             Assert.True(Host.WaitFor(Function() Label(h, "_ToolStripLabel1") = "Filename: (dropped)"))
             Assert.True(Find(h.Sphere, "ProgressBarHotFolder").Visible)
-            Assert.Contains("engine: ToogleHotFolder(False)", Capture(Sub() h.Send("hotfolder.off")))
+            Assert.Contains("engine: ToogleHotFolder(False)", Host.Capture(Sub() h.Send("hotfolder.off")))
             Dim n = Docs(h)
             Png(Path.Combine(dir, "ignored.png"))
             Host.Pump(1000)
@@ -323,7 +312,7 @@ Public Class DocumentTests
     Public Sub TwainScanWithAnIndexOutOfRangeReturnsBeforeAnyTwainCall()
         Dim t As New SceyeSphereToolbox_Twain.clsSceyeSphereToolbox_Twain()
         Assert.Equal(2, t.GetSourcesList(True).Count)
-        Dim log = Capture(Sub()
+        Dim log = Host.Capture(Sub()
                               Assert.Equal(-1, t.Scan_With_GUI(2))
                               Assert.Equal(-1, t.Scan_With_GUI(-1))
                           End Sub)

@@ -27,6 +27,29 @@ Public Class Host
 
     Public Property Returned As Integer
 
+    ''' <summary>A started session; the camera stand-in reads SCEYE_CAMERA_A3 when the licence command creates it.</summary>
+    Public Shared Function Start(Optional ByVal a3 As Boolean = False) As Host
+        Dim old As String = Environment.GetEnvironmentVariable("SCEYE_CAMERA_A3")
+        Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", If(a3, "1", "0"))
+        Try
+            Return New Host()
+        Finally
+            Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", old)
+        End Try
+    End Function
+
+    ''' <summary>What the stand-ins print while act runs.</summary>
+    Public Shared Function Capture(ByVal act As Action) As String
+        Dim w As New IO.StringWriter(), old As IO.TextWriter = Console.Out
+        Console.SetOut(w)
+        Try
+            act()
+        Finally
+            Console.SetOut(old)
+        End Try
+        Return w.ToString()
+    End Function
+
     Public Shared Sub Pump(ByVal ms As Integer)
         Dim until As Date = Date.Now.AddMilliseconds(ms)
         Do

@@ -60,13 +60,6 @@ Public Class ScreenTests
                       End Sub)
     End Function
 
-    ' What the stand-ins print while act runs.
-    Private Shared Function Heard(ByVal act As Action) As String
-        Dim w As New IO.StringWriter(), was As IO.TextWriter = Console.Out
-        Console.SetOut(w) : act() : Console.SetOut(was)
-        Return w.ToString()
-    End Function
-
     ' A page image for the file dialog and the camera.
     Private Shared Function Picture(ByVal name As String, ByVal c As Color) As String
         Picture = IO.Path.Combine(IO.Path.GetTempPath(), "screentests-" & name & ".png")
@@ -75,13 +68,8 @@ Public Class ScreenTests
 
     ' A session whose camera has connected; an A3 camera if asked (the stand-in reads SCEYE_CAMERA_A3).
     Private Shared Function Session(Optional ByVal a3 As Boolean = False) As Host
-        Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", If(a3, "1", Nothing))
-        Try
-            Session = New Host()
-            Assert.True(Connected(Session))
-        Finally
-            Environment.SetEnvironmentVariable("SCEYE_CAMERA_A3", Nothing)
-        End Try
+        Session = Host.Start(a3)
+        Assert.True(Connected(Session))
     End Function
 
     ' A camera slow to deliver its frames: the program's messages keep running while each frame is
@@ -380,7 +368,7 @@ Public Class ScreenTests
             Dim key = Function(msg As Integer, k As Keys) filters.Contains(mgr) AndAlso mgr.PreFilterMessage(Message.Create(h.Sphere.Handle, msg, New IntPtr(k), IntPtr.Zero))
             Assert.True(key(&H100, Keys.F12) And key(&H100, Keys.F12) And key(&H100, Keys.Left))
             Assert.Equal({2, 0}, {Pages(h), Engine(h).GetIntInfo("CurrentPageIndex")})
-            Dim said = Heard(Sub()
+            Dim said = Host.Capture(Sub()
                                  For Each k In {Keys.Enter, Keys.Back, Keys.Escape, Keys.Space, Keys.F5}
                                      key(&H100, k)
                                  Next
@@ -412,11 +400,11 @@ Public Class ScreenTests
             Assert.True(Host.WaitFor(Function() pv.Height > 0))
             Assert.Same(Ctl(p3, "Panel1"), pv.Parent)
             Assert.Equal(New Rectangle(10, 10, 300, 400), pv.Bounds)
-            Assert.Contains("engine: SetPreviewSizeMode(0)", Heard(click))
+            Assert.Contains("engine: SetPreviewSizeMode(0)", Host.Capture(click))
             Assert.Equal(-378, pv.Top)
-            Assert.Contains("engine: SetPreviewSizeMode(1)", Heard(click))
+            Assert.Contains("engine: SetPreviewSizeMode(1)", Host.Capture(click))
             Assert.Equal(10, pv.Top)
-            Assert.Contains("engine: ImportSinglePageFromExternalSharedMemory(2480, 3508, 1)", Heard(Sub() h.Send("sceye.scan.now")))
+            Assert.Contains("engine: ImportSinglePageFromExternalSharedMemory(2480, 3508, 1)", Host.Capture(Sub() h.Send("sceye.scan.now")))
         End Using
         Dim said As New List(Of String), reg = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("TypeLib\{144BDA6D-5660-4E50-98F1-787CB755A57D}\1.0\0\win32", True), dll = reg.GetValue("")
         reg.SetValue("", dll & ".missing")
