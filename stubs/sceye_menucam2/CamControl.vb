@@ -29,6 +29,7 @@ Public Class CamControl
     Public Event LiveStreamOn()
 
     Private Const SERIAL As Integer = 31415926
+    Private Shared ReadOnly SerialString As String = "SC_511_" & SERIAL.ToString("0000_0000")
     Private mA3 As Boolean = Environment.GetEnvironmentVariable("SCEYE_CAMERA_A3") = "1"
     Private mConnection, mLaser, mLight, mAutoDetection, mContrast As Integer
     Private mColorMode As Integer = 1, mDPI As Integer = 300, mAddParam As Integer = 10, mBrightness As Integer = 65536
@@ -43,11 +44,15 @@ Public Class CamControl
         Console.WriteLine("camera: " & name & "(" & String.Join(", ", args) & ")")
     End Sub
 
-    ' The field the camera sees at dpi (A4 portrait, A3 landscape unless feature 300 turns it),
-    ' filled with the image of SCEYE_CAMERA_IMAGE or left a white page.
-    Private Function Grab(ByVal dpi As Integer) As Bitmap
+    ' The field the camera sees at dpi, in pixels (A4 portrait, A3 landscape unless feature 300 turns it).
+    Private Function Field(ByVal dpi As Integer) As Size
         Dim w As Integer = If(mA3, 420, 210) * dpi / 25.4, h As Integer = 297 * dpi / 25.4
-        If (mFeatures(300) And 1) = 1 Then w = h : h = If(mA3, 420, 210) * dpi / 25.4
+        Return If((mFeatures(300) And 1) = 1, New Size(h, w), New Size(w, h))
+    End Function
+
+    ' The field at dpi, filled with the image of SCEYE_CAMERA_IMAGE or left a white page.
+    Private Function Grab(ByVal dpi As Integer) As Bitmap
+        Dim s As Size = Field(dpi), w As Integer = s.Width, h As Integer = s.Height
         Dim b As New Bitmap(w, h, PixelFormat.Format24bppRgb), f As String = Environment.GetEnvironmentVariable("SCEYE_CAMERA_IMAGE")
         Using g As Graphics = Graphics.FromImage(b)
             g.Clear(Color.White)
@@ -225,7 +230,7 @@ Public Class CamControl
 
     Public Function GetSerialNumberString() As String
         Log("GetSerialNumberString")
-        Return "SC_511_" & SERIAL.ToString("0000_0000")
+        Return SerialString
     End Function
 
     Public Function GetLastConnectedSerialNumber() As Integer
@@ -235,7 +240,7 @@ Public Class CamControl
 
     Public Function GetLastConnectedSerialNumberString() As String
         Log("GetLastConnectedSerialNumberString")
-        Return "SC_511_" & SERIAL.ToString("0000_0000")
+        Return SerialString
     End Function
 
     Public Sub GetCameraDetails(ByRef P_ID As Integer, ByRef firmware As Integer, ByRef serialnumber As Integer)
@@ -245,9 +250,7 @@ Public Class CamControl
 
     Public Function GetPrescanImage(ByVal iType As Integer, ByRef iWidth As Integer, ByRef iHeight As Integer) As Integer
         Log("GetPrescanImage", iType)
-        Using b As Bitmap = Grab(mDPI)
-            iWidth = b.Width : iHeight = b.Height
-        End Using
+        iWidth = Field(mDPI).Width : iHeight = Field(mDPI).Height
         Return 0
     End Function
 
