@@ -15,7 +15,7 @@ dotnet build SceyeSphere.slnx -nologo -v q -clp:ErrorsOnly >&2
 # Everything a run writes (AppData, Mono's registry, exports) stays under RUN.
 RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 RUN=${RUN:-$ROOT/out/run}
-rm -rf "$RUN" && mkdir -p "$RUN/AppData" "$RUN/registry" "$RUN/home" "$RUN/tmp"
+rm -rf "$RUN" && mkdir -p "$RUN/AppData" "$RUN/registry" "$RUN/home/Desktop" "$RUN/tmp"
 export MONO_IOMAP=all AppData=$RUN/AppData MONO_REGISTRY_PATH=$RUN/registry HOME=$RUN/home TMPDIR=$RUN/tmp
 export DTWAIN_SOURCES=${DTWAIN_SOURCES:-$ROOT/stubs/DTWAIN/sources}
 # The camera stand-in is registered as its installer would; the licence server stand-in listens on

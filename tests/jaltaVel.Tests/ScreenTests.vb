@@ -333,8 +333,7 @@ Public Class ScreenTests
 
     <Fact>
     Public Sub ToolbarShowsNameAndPageScrollsAndShowsExportProgressWithItsMoreLink()
-        Dim desk As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-        IO.Directory.CreateDirectory(desk)
+        Dim desk As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) ' made by run.sh
         Using h As Host = Session()
             Dim sc = h.Sphere
             h.Send("sceye.scan.now")
