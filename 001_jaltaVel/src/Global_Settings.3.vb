@@ -335,7 +335,9 @@ Partial Public Class Global_Settings
         Dim bkColor As Color
         ' Cancelling raises no event, so the colour stays unchanged. The preset buttons send their
         ' own BackColor, so the palette is set in the designer.
-        If MyColorPicker.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim dlgResult As DialogResult = MyColorPicker.ShowDialog()
+        MyColorPicker.Dispose()
+        If dlgResult <> DialogResult.OK Then Exit Sub
 
         bkColor = MyColorPicker.Color
         RaiseEvent SetBkColor(bkColor)
@@ -439,6 +441,7 @@ Partial Public Class Global_Settings
         AddHandler x.evtSuccess, AddressOf FreeRegisterSuccess
 
         x.ShowDialog()
+        x.Dispose()
 
     End Sub
 

@@ -310,7 +310,7 @@ Public Class SphereControl
             m3DPanel.RestartExportGeneralProgress()
             m3DPanel.ExportDocs(l)
         Catch ex As Exception
-
+            mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message)
         End Try
 
     End Sub
@@ -354,6 +354,7 @@ Public Class SphereControl
                 System.IO.Directory.CreateDirectory(exportDirectory)
             Catch ex As Exception
                 PrintError(-10)
+                Exit Sub
             End Try
 
         End If
@@ -402,9 +403,10 @@ Public Class SphereControl
         Dim finalFilename As String = printSubDir & "\" & CreatePrintFilename(subDirExist)
         If m3DPanel.ExportDocToPrint(finalFilename, retFilename) >= 0 Then
 
-            ' This blocks until the export writes the file. DoEvents keeps messages flowing
-            ' meanwhile, so other event handlers can run during the wait.
-            While System.IO.File.Exists(retFilename) = False
+            ' This blocks until the export writes the file, or until every export has ended
+            ' without it. DoEvents keeps messages flowing meanwhile, so other event handlers can
+            ' run during the wait.
+            While System.IO.File.Exists(retFilename) = False AndAlso m3DPanel.isExportFinished() = False
                 Application.DoEvents()
             End While
             If System.IO.File.Exists(retFilename) Then
@@ -441,6 +443,7 @@ Public Class SphereControl
                 System.IO.Directory.CreateDirectory(exportDirectory)
             Catch ex As Exception
                 MailError(-10)
+                Exit Sub
             End Try
 
         End If
@@ -483,9 +486,11 @@ Public Class SphereControl
 
         Dim retFilename As String = ""
         Dim finalFilename As String = mailSubDir & "\" & CreateMailFilename(subDirExist)
-        ' There is no wait here. The file is opened only if it already exists when the export call
-        ' returns.
+        ' As for print, this waits until the export writes the file or every export has ended.
         If m3DPanel.ExportDocToPrint(finalFilename, retFilename) >= 0 Then
+            While System.IO.File.Exists(retFilename) = False AndAlso m3DPanel.isExportFinished() = False
+                Application.DoEvents()
+            End While
             If System.IO.File.Exists(retFilename) Then
                 System.Diagnostics.Process.Start(retFilename)
             End If
@@ -799,6 +804,7 @@ Public Class SphereControl
 
 
         FinishTimer.Stop()
+        FinishTimer.Dispose()
         mFinishDlg.Hide()
 
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " 1")

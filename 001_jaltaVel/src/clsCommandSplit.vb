@@ -110,14 +110,15 @@ Public Class clsCommandSplit
                 Select Case cmdArr(2)
                     Case "acquire"
                         ' err starts at 99, so without a handler, or with a handler that leaves it
-                        ' non-negative, no error text is set.
+                        ' non-negative, the acquire counts as done and no error text is set.
                         Dim err As Integer = 99
                         RaiseEvent TwainAcquire(err)
                         If err < 0 Then
                             AnswerString = "Twain scanner not ready"
                             AnswerID = err
+                            Return -5
                         End If
-                        Return -5
+                        Return 0
                     Case "ready"
 
 
@@ -179,6 +180,7 @@ Public Class clsCommandSplit
 
         Select Case cmdArr(1)
             Case "scan"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "now"
 
@@ -186,6 +188,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "laser"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "off"
                         m3DPanel.SendCommand("Sceye.Laser.Off")
@@ -200,6 +203,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "light"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "off"
                         m3DPanel.SendCommand("Sceye.Light.Off")
@@ -212,6 +216,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "colormode"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "colour"
                         m3DPanel.SendCommand("Sceye.ScanColor.Color")
@@ -236,6 +241,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "resolution"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "100dpi"
                         m3DPanel.SendCommand("Sceye.ScanDPI.100")
@@ -265,6 +271,7 @@ Public Class clsCommandSplit
                 End Select
 
             Case "mode"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "manual"
                         RaiseEvent SwitchToManualscan()
@@ -302,6 +309,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "textfilter"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "on"
                         m3DPanel.SendCommand("Sceye.Filter.Text.On")
@@ -322,6 +330,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "autocrop"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "on"
                         m3DPanel.SendCommand("Sceye.Autocrop.On")
@@ -350,6 +359,7 @@ Public Class clsCommandSplit
                         End Select
                 End Select
             Case "rotation"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "left"
                         If m3DPanel.isA3() <> 0 Then
@@ -358,6 +368,7 @@ Public Class clsCommandSplit
                         Else
                             AnswerString = "not supported"
                             AnswerID = -1
+                            Return -1
                         End If
                         Return 0
                     Case "right"
@@ -395,6 +406,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "brightness"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "auto"
                         ' Only "on" and "off" are recognised as the fourth word. Anything else
@@ -440,6 +452,7 @@ Public Class clsCommandSplit
                 End Select
 
             Case "contrast"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "auto"
                         ' Only "on" and "off" are recognised as the fourth word. Anything else
@@ -448,9 +461,10 @@ Public Class clsCommandSplit
                         Select Case cmdArr(3)
                             Case "on"
                                 m3DPanel.SendValueChangeCommand("Sceye.Contrast", "20")
+                                m3DPanel.SendCommand("Sceye.AutoContrast.On")
                                 Return 0
                             Case "off"
-                                m3DPanel.SendValueChangeCommand("Sceye.Contrast", "20")
+                                m3DPanel.SendCommand("Sceye.AutoContrast.Off")
                                 Return 0
                         End Select
                     Case "getvalue"
@@ -564,6 +578,7 @@ Public Class clsCommandSplit
         AnswerString = ""
         Select Case cmdArr(1)
             Case "load"
+                If cmdArr.Length < 3 Then Return -3
                 Select Case cmdArr(2)
                     Case "default"
                         m3DPanel.AddCommand("InitLoading")

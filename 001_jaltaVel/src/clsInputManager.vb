@@ -234,11 +234,11 @@ Public Class clsInputManager
             End If
 
             If (m.Msg = WM_MOUSEWHEEL) Then
-                Return HandleMouseWheel(m.WParam)
+                Return HandleMouseWheel(BitConverter.ToInt32(BitConverter.GetBytes(m.WParam.ToInt64()), 0))
             End If
 
             If (m.Msg = WM_MOUSEWHEEL) Then
-                Return HandleMouseWheel(m.WParam)
+                Return HandleMouseWheel(BitConverter.ToInt32(BitConverter.GetBytes(m.WParam.ToInt64()), 0))
             End If
 
         End If
@@ -340,7 +340,7 @@ Public Class clsInputManager
             ' so Shift alone still reaches the plain mapping and Shift+Left gives SelectPrev.
             ' Alt+Ctrl without Shift goes to the Alt mapping.
             If (mAltDown And mCtrlDown And mShiftDown) Then
-                Call HandleKeyDownAllModifier(key)
+                Return HandleKeyDownAllModifier(key)
             ElseIf Not (mAltDown) And Not (mCtrlDown) Then
                 Return HandleKeyDownNoModifier(key)
             ElseIf (mAltDown) Then
@@ -542,6 +542,7 @@ Public Class clsInputManager
                 ' HandleAltUp.
                 Case Windows.Forms.Keys.Menu
                     mAltDown = False
+                    mLastSystemKeyDownCode = Windows.Forms.Keys.None
                     mLandatorSphere.AddCommand("HandleAltUp")
 
                 Case Windows.Forms.Keys.ControlKey
@@ -586,7 +587,7 @@ Public Class clsInputManager
                 Case Windows.Forms.Keys.Menu
 
                     ' Holding Alt repeats this message. The guard sends HandleAltDown once per
-                    ' press, until a system key-up or SetKeyBoardMouse(False) clears it.
+                    ' press, until an Alt key-up, any system key-up or SetKeyBoardMouse(False) clears it.
                     If mLastSystemKeyDownCode <> Windows.Forms.Keys.Menu Then
 
                         mAltDown = True
@@ -594,8 +595,8 @@ Public Class clsInputManager
                         mLastSystemKeyDownCode = Windows.Forms.Keys.Menu
                     End If
 
-                Case Windows.Forms.Keys.Control
-                    ' Do nothing
+                Case Windows.Forms.Keys.ControlKey
+                    mCtrlDown = True
 
                 Case Else
                     handled = HandleKeyDownAltModifier(key)
@@ -632,6 +633,12 @@ Public Class clsInputManager
                 Case Windows.Forms.Keys.Menu
                     mAltDown = False
                     mLandatorSphere.AddCommand("HandleAltUp")
+
+                Case Windows.Forms.Keys.ControlKey
+                    mCtrlDown = False
+
+                Case Windows.Forms.Keys.ShiftKey
+                    mShiftDown = False
 
                 Case Else
                     handled = False

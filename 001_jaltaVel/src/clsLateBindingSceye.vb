@@ -230,6 +230,7 @@ Public Class clsLateBindingSceye
 
             ' Fill makes the viewer track the container's size.
             m_Sceye.Dock = DockStyle.Fill
+            m_bInitialized = True
 
         End If
 

@@ -200,13 +200,14 @@ Partial Public Class frmExportProgress
         Dim iEP As Integer = 0
 
         'get all progress stuff:
+        Me.mIgnoreProgressCount = 0
         iReturnValue = mSceyeSphere.GetExportProgress(index, strDocID, iPageIndex, iPageCount, iPageExportProgress, iPageExportResult, strFinalFilename)
         While iReturnValue >= 0
 
             index = index + 1
             If iPageExportResult = 0 Then
-                ' The count is only added to here and set to 0 in the constructor, so each call
-                ' also keeps the entries skipped by earlier calls.
+                ' The count starts again at 0 on each call (see above the loop), so it holds the
+                ' entries already finished now.
                 Me.mIgnoreProgressCount += 1
             End If
 
@@ -409,10 +410,9 @@ Partial Public Class frmExportProgress
                         Dim internalHeight As Single = cellBounds.Height - 2
 
                         Dim lg1 As New Drawing2D.LinearGradientBrush(cellBounds, Color.FromArgb(240, newValue.ForeColor2), Color.FromArgb(60, newValue.ForeColor2), Drawing2D.LinearGradientMode.Horizontal)
-                        g.FillRectangle(New SolidBrush(m_DrawColor), cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percent * cellBounds.Width - 4)), cellBounds.Height - 4)
+                        g.FillRectangle(myPen, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32(percent * (cellBounds.Width - 4)), cellBounds.Height - 4)
                         ' A ForeColor2 gradient fading from alpha 240 to 60 is laid over the solid
-                        ' bar. Example for a 204 px wide cell at 50 %: the solid bar is 98 px wide
-                        ' and the gradient 100 px.
+                        ' bar. Example for a 204 px wide cell at 50 %: both are 100 px wide.
                         g.FillRectangle(lg1, New Rectangle(cellBounds.X + 2, cellBounds.Y + 2, CType(CType(percent * (cellBounds.Width - 4), Single), Integer), cellBounds.Height - 4))
                         Dim percClientSF As New StringFormat
                         With percClientSF
@@ -446,6 +446,9 @@ Partial Public Class frmExportProgress
 
                         g.DrawString(iPct.ToString + " %", cellStyle.Font, myPenText, cellBounds, percClientSF)
                         lg1.Dispose()
+                        boldFont.Dispose()
+                        percClientSF.Dispose()
+                        drawFormat.Dispose()
                     Else
                         'draw selected state when a row is selected
                         If Not Me.DataGridView.CurrentCell Is Nothing AndAlso Me.DataGridView.CurrentCell.RowIndex = rowIndex Then
@@ -454,6 +457,8 @@ Partial Public Class frmExportProgress
                             g.DrawString(iPct.ToString + " %", cellStyle.Font, myPenText, cellBounds.X + 6, cellBounds.Y + 2)
                         End If
                     End If
+                    myPen.Dispose()
+                    myPenText.Dispose()
                 End If
             End If
         End Sub
@@ -465,7 +470,8 @@ Partial Public Class frmExportProgress
 
     Private Sub frmExportProgress_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Every close request, from Button1 or the title bar, is cancelled and the form hidden, so
-        ' the instance and its timer keep running.
+        ' the instance and its timer keep running. Application exit and shutdown close it.
+        If e.CloseReason = CloseReason.ApplicationExitCall Or e.CloseReason = CloseReason.WindowsShutDown Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub

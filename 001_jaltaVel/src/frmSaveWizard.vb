@@ -549,12 +549,13 @@ Public Class frmSaveWizard
         For Each strDocID In aListOfDocIDs
             ' Each ID is split at ":". The first part is what gets exported and the second part is
             ' what gets displayed. Example: "DOC0000001:Scan A" is shown as "Scan A" with Tag
-            ' "DOC0000001". An ID with nothing after the colon shows the first part.
+            ' "DOC0000001". An ID with nothing after the colon, or without a colon, shows the first
+            ' part.
             arr = Split(strDocID, ":")
             ' IDs whose first part is shorter than 10 characters are left out of the list.
             If (Len(arr(0)) >= 10) Then
 
-                If (Len(arr(1)) > 0) Then
+                If arr.Length > 1 AndAlso (Len(arr(1)) > 0) Then
                     With LV_Docs.Items.Add(arr(1))
                         .Tag = arr(0)
                         ' Placeholder text, replaced by UpdateExportFormat with the preview name.
@@ -630,7 +631,8 @@ Public Class frmSaveWizard
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_SaveProfile.Click
         'Save current Profile
         Dim strProfilename As String = InputBox(m_strLng_InputBox_EnterProfileName_Text, m_strLng_InputBox_ProfileName_Title_Text, m_strLng_InputBox_ProfileDefault_Text)
-        ' InputBox returns "" when cancelled. This call still runs with that name.
+        ' InputBox returns "" when cancelled; nothing is saved then.
+        If strProfilename = "" Then Exit Sub
         Call SaveGlobalSettingsProfileData(strProfilename,
                                            TextBox_Folderpath.Text, _
                                            m_SelectedExportFormat, _

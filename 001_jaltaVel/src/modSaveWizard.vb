@@ -101,6 +101,9 @@ Module modSaveWizard
         Dim strExportDocumentName As String
         Dim nExportFormat As Integer
         Dim strSourceFullFilename As String
+        ' Names already given in this export; a repeated one gets the document's number appended,
+        ' so no export overwrites another.
+        Dim lstUsedFilenames As New List(Of String)
 
         For nIndex = 0 To aListOfExportDocumentIdentifiers.Count - 1
             strExportDocumentIdentifier = aListOfExportDocumentIdentifiers(nIndex)
@@ -120,6 +123,8 @@ Module modSaveWizard
             Else
                 strSourceFullFilename = aExportItemData.strTargetDir & "\" & strExportDocumentName
             End If
+            If lstUsedFilenames.Contains(strSourceFullFilename) Then strSourceFullFilename = strSourceFullFilename & " (" & CStr(nIndex + 1) & ")"
+            lstUsedFilenames.Add(strSourceFullFilename)
 
             nExportFormat = 0
             Select Case aExportItemData.exportFormat

@@ -212,7 +212,7 @@ Public Class sceyeSphere_3D_Panel
         RaiseEvent CamInitializedPanel(True)
         RaiseEvent SphereNotify("init.done")
 
-        Return 0
+        Return Init3D
 
     End Function
 
@@ -243,7 +243,9 @@ Public Class sceyeSphere_3D_Panel
         Console.WriteLine("SystemInformation.VirtualScreen.Width : " & System.Windows.Forms.SystemInformation.VirtualScreen.Width & _
                           "  SystemInformation.VirtualScreen.Height: " & System.Windows.Forms.SystemInformation.VirtualScreen.Height)
 
-        Console.WriteLine("Me.CreateGraphics.DpiX: " & Me.CreateGraphics().DpiX & "  Me.CreateGraphics.DpiY: " & Me.CreateGraphics().DpiY)
+        Using g As Graphics = Me.CreateGraphics()
+            Console.WriteLine("Me.CreateGraphics.DpiX: " & g.DpiX & "  Me.CreateGraphics.DpiY: " & g.DpiY)
+        End Using
 
 
 
@@ -644,7 +646,8 @@ Public Class sceyeSphere_3D_Panel
 
         ' This scans the export job slots and records in startIndex the slot whose document uid
         ' matches the marked document. Within one pass the query runs once for slot i and once for
-        ' slot i + 1, and the scan stops when either call fails.
+        ' slot i + 1, and the scan stops when either call fails. The matched slot is then queried
+        ' again, so the checks below read its values.
         While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename) = 0)
 
             Console.WriteLine("docUid: " & docGuid)
@@ -674,8 +677,10 @@ Public Class sceyeSphere_3D_Panel
         Dim x As Integer = 0
 
         If bIndex Then
+            mSceyeSphere.GetExportProgress(startIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
             If Not nextIndex = 0 Then
             Else
+                exportName = strOutputFilename
                 Return 0
                 'Falls finished ist
 
@@ -1264,7 +1269,7 @@ Public Class sceyeSphere_3D_Panel
             Exit Sub
         End If
 
-        If Not Me.Bounds.Contains(p2) Then
+        If Not Panel1.ClientRectangle.Contains(p2) Then
             SimulateMouseDown(p.X, p.Y)
             Exit Sub
         End If
@@ -1296,7 +1301,7 @@ Public Class sceyeSphere_3D_Panel
             Exit Sub
         End If
 
-        If Not Me.Bounds.Contains(p2) Then
+        If Not Panel1.ClientRectangle.Contains(p2) Then
             SimulateMouseUp(p.X, p.Y)
             Exit Sub
         End If
@@ -1567,7 +1572,8 @@ Public Class sceyeSphere_3D_Panel
 
             i = i + 1
             sumExportJobs = sumExportJobs + 1
-            If nextIndex = 0 Then
+            ' Result 0 is a finished export and 2 a failed one; both have ended.
+            If nextIndex = 0 Or nextIndex = 2 Then
                 sumFinishedExportJobs = sumFinishedExportJobs + 1
             End If
 

@@ -195,7 +195,9 @@ Partial Class sceyeSphere_Panel
         Dim ptPos As Point
         ptPos.X = -10
         ptPos.Y = 0
-        fWidth = 100 * (Me.CreateGraphics().DpiX / 96)
+        Using g As Graphics = Me.CreateGraphics()
+            fWidth = 100 * (g.DpiX / 96)
+        End Using
         fWidth += 20
         For i As Integer = 0 To CInt(fWidth) Step 2
             ptPos.X = 0 - i
@@ -210,7 +212,9 @@ Partial Class sceyeSphere_Panel
         ptPos.X = -10
         ptPos.Y = 0
         mActiveTlp = TLPMenu
-        fWidth = 100 * (Me.CreateGraphics().DpiX / 96)
+        Using g As Graphics = Me.CreateGraphics()
+            fWidth = 100 * (g.DpiX / 96)
+        End Using
         fWidth += 20
         For i As Integer = 0 To CInt(fWidth) Step 2
             ptPos.X = CInt(fWidth * -1 + i)

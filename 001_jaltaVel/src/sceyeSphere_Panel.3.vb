@@ -377,7 +377,7 @@ Partial Public Class sceyeSphere_Panel
         Dim strFname As String
         If Not mbClosing Then
             RaiseEvent SendCmd("KeyboardManager.Off")
-            strFname = InputBox(mMessageBoxTitle, "Enter New Filename")
+            strFname = InputBox("Enter New Filename", mMessageBoxTitle)
             ' InputBox returns "" on cancel, so cancel and blank names both leave the filename
             ' unchanged.
             If strFname.Trim().Length <> 0 Then
@@ -626,9 +626,11 @@ Partial Public Class sceyeSphere_Panel
             ' Border 0 means off and 2 means on. Any other border size does nothing.
             Select Case iButtonState
                 Case OFF
+                    ButtonAutoBrightness.FlatAppearance.BorderSize = [ON]
                     RaiseEvent SendCmd("Sceye.AutoBrightness.On")
                     SetAutoBrightnessState(1)
                 Case [ON]
+                    ButtonAutoBrightness.FlatAppearance.BorderSize = OFF
                     RaiseEvent SendCmd("Sceye.AutoBrightness.Off")
                     SetAutoBrightnessState(2)
             End Select

@@ -618,8 +618,8 @@ Partial Public Class sceyeSphere_Panel
         InitRegistry(Folder, Section)
         Dim regKey As Microsoft.Win32.RegistryKey
         regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Telratro\sceye-sphere\" & Folder & "\" & Section, True)
-        ' A missing value comes back as an empty string.
-        theValue = regKey.GetValue(Key, "")
+        ' A missing value comes back as DefaultValue.
+        theValue = regKey.GetValue(Key, DefaultValue)
         regKey.Close()
         Return theValue
 

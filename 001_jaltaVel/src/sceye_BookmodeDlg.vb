@@ -13,6 +13,7 @@ Public Class sceye_BookmodeDlg
     Private WithEvents mScanTimerBook As Timer
     Private mBookScanSeconds
     Private mCurrentBookTime As Integer
+    Private mAppIsClosing As Boolean
 
     Public Declare Auto Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
@@ -145,14 +146,19 @@ Public Class sceye_BookmodeDlg
 
     Public Sub AppIsClosing()
         mScanTimerBook.Stop()
+        mAppIsClosing = True
         Me.Close()
     End Sub
 
     Private Sub sceye_BookmodeDlg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Cancelling keeps the form alive so it can be shown again; the timer stops so no scans
-        ' are sent while it is hidden.
+        ' When the application closes, the form closes for good. Otherwise cancelling keeps the
+        ' form alive so it can be shown again; the countdown is switched off so no scans are sent
+        ' while it is hidden.
+        If mAppIsClosing Then Exit Sub
         e.Cancel = True
         mScanTimerBook.Stop()
+        ToggleButtonBookScan.SetState(False)
+        ToggleButtonBookScan_Click(Me, EventArgs.Empty)
 
         Me.Hide()
 
@@ -165,7 +171,7 @@ Public Class sceye_BookmodeDlg
 
         Me.Sceye_VerticalSliderBookTime.SetSliderPosFromValue(0)
         Me.Sceye_VerticalSliderBookTime.SetSliderPosFromValue(5)
-        Me.BookmodeTimerTextBox.Text = "5"
+        BookModeVerticalSlider_ValueChanged(5, 0)
 
     End Sub
 End Class

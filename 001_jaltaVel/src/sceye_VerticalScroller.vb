@@ -17,6 +17,7 @@ Public Class sceye_VerticalScroller
     Dim mButtonPercentageWidth As Double = 0.8
     Private mReferenzValue As Integer = 1000
     Dim mDoubleUpdate As Boolean = False
+    Dim mRangeSet As Boolean = False
 
     'Event
 
@@ -55,16 +56,20 @@ Public Class sceye_VerticalScroller
     Private Sub sceye_VerticalSlider_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         UpdateButtonWidth()
         mSlipOffset = 0
-        ' This overrides any range passed to SetRange before the control loaded.
-        mMinValue = 0
-        mMaxValue = 100
+        ' A range passed to SetRange before the control loaded is kept.
+        If Not mRangeSet Then
+            mMinValue = 0
+            mMaxValue = 100
+        End If
 
         Dim sWidth As Integer = Button1.Height / 2
-        Dim DpiFactorX As Double = CreateGraphics().DpiX / 96.0F
-        Dim DpiFactorY As Double = CreateGraphics().DpiY / 96.0F
+        Dim g As Graphics = CreateGraphics()
+        Dim DpiFactorX As Double = g.DpiX / 96.0F
+        Dim DpiFactorY As Double = g.DpiY / 96.0F
+        g.Dispose()
         ' Only above 96 DPI. At 120 DPI the factor is 1.25, so the track X of 10 becomes 4 and its
         ' width 29 becomes 36.
-        If (CreateGraphics().DpiX > 96) Then
+        If (DpiFactorX > 1) Then
             PictureBox1.Location = New Point(PictureBox1.Location.X / (DpiFactorX * 2), PictureBox1.Location.Y)
             PictureBox1.Width = PictureBox1.Width * DpiFactorX
         End If
@@ -82,6 +87,7 @@ Public Class sceye_VerticalScroller
             mMinValue = min
         End If
         mMaxValue = max
+        mRangeSet = True
     End Sub
 
     Sub SetSliderPosFromValue(ByVal pos As Integer)
@@ -137,7 +143,7 @@ Public Class sceye_VerticalScroller
 
         sliderPos /= (maxLocation - minLocation)
 
-        If (sliderPos <> mValue) Then
+        If (CInt(mMaxValue - sliderPos) <> mValue) Then
             RaiseEvent ValueChanged(mMaxValue - sliderPos, Button1.Location.Y)
         End If
 
@@ -179,12 +185,16 @@ Public Class sceye_VerticalScroller
         SetSliderPosFromValue(mValue)
         UpdateButtonWidth()
 
-        Dim DpiFactorX As Double = CreateGraphics().DpiX / 96.0F
-        Dim DpiFactorY As Double = CreateGraphics().DpiY / 96.0F
-        If (CreateGraphics().DpiX > 96) Then
-            ' At high DPI the track is made 95% of the control's height, after the limits above
-            ' were taken.
+        Dim g As Graphics = CreateGraphics()
+        Dim DpiFactorX As Double = g.DpiX / 96.0F
+        Dim DpiFactorY As Double = g.DpiY / 96.0F
+        g.Dispose()
+        If (DpiFactorX > 1) Then
+            ' At high DPI the track is made 95% of the control's height, and the limits and the
+            ' handle follow the new track.
             PictureBox1.Height = Me.Height - Me.Height * 0.05
+            mMaxButtonLocation = PictureBox1.Height
+            SetSliderPosFromValue(mValue)
         End If
     End Sub
 

@@ -18,6 +18,7 @@ Public Class sceye_VerticalSlider
     Private mButtonPercentageWidth As Double = 0.8
     Private mReferenzValue As Integer = 1000
     Private mDoubleUpdate As Boolean = False
+    Private mRangeSet As Boolean = False
 
     'Event
 
@@ -56,16 +57,20 @@ Public Class sceye_VerticalSlider
     Private Sub sceye_VerticalSlider_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         UpdateButtonWidth()
         mSlipOffset = 0
-        ' Any range passed to SetRange before the control loads is replaced here by 0 to 100.
-        mMinValue = 0
-        mMaxValue = 100
+        ' A range passed to SetRange before the control loads is kept.
+        If Not mRangeSet Then
+            mMinValue = 0
+            mMaxValue = 100
+        End If
 
         Dim sWidth As Integer = Button1.Height / 2
-        Dim DpiFactorX As Double = CreateGraphics().DpiX / 96.0F
-        Dim DpiFactorY As Double = CreateGraphics().DpiY / 96.0F
+        Dim g As Graphics = CreateGraphics()
+        Dim DpiFactorX As Double = g.DpiX / 96.0F
+        Dim DpiFactorY As Double = g.DpiY / 96.0F
+        g.Dispose()
         ' Only above 96 DPI the track is moved left and widened by the DPI factor. At 144 DPI the
         ' factor is 1.5, so X 10 becomes about 3 and width 29 becomes 44.
-        If (CreateGraphics().DpiX > 96) Then
+        If (DpiFactorX > 1) Then
             PictureBox1.Location = New Point(PictureBox1.Location.X / (DpiFactorX * 2), PictureBox1.Location.Y)
             PictureBox1.Width = PictureBox1.Width * DpiFactorX
         End If
@@ -83,6 +88,7 @@ Public Class sceye_VerticalSlider
             mMinValue = min
         End If
         mMaxValue = max
+        mRangeSet = True
     End Sub
 
     Sub SetSliderPosFromValue(ByVal pos As Integer)
@@ -131,7 +137,7 @@ Public Class sceye_VerticalSlider
 
         sliderPos /= (maxLocation - minLocation)
 
-        If (sliderPos <> mValue) Then
+        If (CInt(mMaxValue - sliderPos) <> mValue) Then
             RaiseEvent ValueChanged(mMaxValue - sliderPos, Button1.Location.Y)
         End If
 
@@ -173,10 +179,14 @@ Public Class sceye_VerticalSlider
         SetSliderPosFromValue(mValue)
         UpdateButtonWidth()
 
-        Dim DpiFactorX As Double = CreateGraphics().DpiX / 96.0F
-        Dim DpiFactorY As Double = CreateGraphics().DpiY / 96.0F
-        If (CreateGraphics().DpiX > 96) Then
+        Dim g As Graphics = CreateGraphics()
+        Dim DpiFactorX As Double = g.DpiX / 96.0F
+        Dim DpiFactorY As Double = g.DpiY / 96.0F
+        g.Dispose()
+        If (DpiFactorX > 1) Then
             PictureBox1.Height = Me.Height - Me.Height * 0.05
+            mMaxButtonLocation = PictureBox1.Height
+            SetSliderPosFromValue(mValue)
         End If
     End Sub
 

@@ -124,6 +124,7 @@ Public Class clsSceyeSphereToolbox_Twain
             If (Not (sNameProduct.ToLower.Contains("sceye")) OrElse bWithSceye = True) Then ResultList.Add(oProduct)
 
         Next
+        DTWAINAPI.DTWAIN_ArrayDestroy(hSourceArray)
 
         ' Scan_With_GUI indexes into this list, so callers must pass indexes from the most recent
         ' GetSourcesList call.
@@ -253,6 +254,7 @@ Public Class clsSceyeSphereToolbox_Twain
                             bmpio.Convert(pBuf, bm)
 
                             bm.Save(Path.GetFullPath(m_strHotfolderPath + "\" + GenerateFilename(dNow, aPage)))
+                            bm.Dispose()
 
                             aPage += 1
 
@@ -262,8 +264,10 @@ Public Class clsSceyeSphereToolbox_Twain
                 End If
 
 
-                ' The source is closed only when DTWAIN_AcquireNativeEx returned a positive value.
-                ' The acquisition array is destroyed in either case.
+                ' The source is closed whatever DTWAIN_AcquireNativeEx returned, and the
+                ' acquisition array is destroyed in either case.
+                DTWAINAPI.DTWAIN_CloseSource(hSource)
+            Else
                 DTWAINAPI.DTWAIN_CloseSource(hSource)
             End If
 

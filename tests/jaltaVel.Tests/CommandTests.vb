@@ -188,7 +188,8 @@ Public Class CommandTests
     End Sub
 
     ' clsCommandSplit: unknown words give -1 (an unknown group leaves the caller's answer, a handler clears it);
-    ' missing or unparsable values give -3, but nav and sidebar answer -1 when short.
+    ' missing or unparsable values give -3 (also a group of two words that needs a third), but nav and
+    ' sidebar answer -1 when short.
     <Fact>
     Public Sub UnknownWordsAndMissingValues()
         Using h = Host.Start()
@@ -202,7 +203,7 @@ Public Class CommandTests
             Assert.All({"sceye.colormode.purple", "sceye.brightness.auto.maybe", "sceye.contrast.auto.maybe", "basic.nav",
                         "basic.nav.back", "basic.sidebar.left", "basic.sidebar.right.open", "touch.3d.pinch"},
                        Sub(c) Assert.Equal(-1, Rc(h, c)))
-            Assert.All({"sceye.brightness.auto", "sceye.brightness.setvalue", "sceye.brightness.setvalue.x",
+            Assert.All({"sceye.scan", "sceye.laser", "sceye.resolution", "sceye.contrast", "sceye.brightness.auto", "sceye.brightness.setvalue", "sceye.brightness.setvalue.x",
                         "sceye.contrast.auto", "sceye.contrast.setvalue", "sceye.contrast.setvalue.x", "touch.3d"},
                        Sub(c) Assert.Equal(-3, Rc(h, c)))
         End Using

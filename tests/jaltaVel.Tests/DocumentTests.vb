@@ -157,8 +157,8 @@ Public Class DocumentTests
     <Fact>
     Public Sub ArchiveCleanupAndLoadDefault()
         Using h As New Host()
-            Assert.Equal("0:ArchiveCleanUp() 0:AddCommand(InitLoading) -3: -1: -1:",
-                         Calls(h, "basic.archive.cleanup basic.load.default basic.archive basic.archive.x basic.load.x"))
+            Assert.Equal("0:ArchiveCleanUp() 0:AddCommand(InitLoading) -3: -1: -1: -3:",
+                         Calls(h, "basic.archive.cleanup basic.load.default basic.archive basic.archive.x basic.load.x basic.load"))
         End Using
     End Sub
 
@@ -202,6 +202,36 @@ Public Class DocumentTests
             Dim pdf = Assert.Single(Directory.GetFiles(dir))
             Assert.StartsWith("Document_", Path.GetFileName(pdf))
             Assert.StartsWith("%PDF", System.IO.File.ReadAllText(pdf))
+            ' Each later export counts only its own pages.
+            For i = 1 To 2
+                Dim again = NewDir("again")
+                Export(h, again, "RButton_Pdf")
+                Assert.True(Host.WaitFor(Function() Directory.GetFiles(again).Length = 1))
+                Host.Pump(300)
+                Assert.Equal(2, bar.Maximum)
+            Next
+            ' Two documents named by the date-time rule in one export get two files; a cancelled
+            ' profile name saves no profile; an ID without a colon is listed as it is.
+            h.Send("doc.new")
+            h.Send("doc.pin.all")
+            Dim rules = NewDir("rule")
+            h.Send("doc.export")
+            w = Application.OpenForms.OfType(Of jaltaVel.frmSaveWizard)().Last()
+            Dim profiles = CType(Find(w, "LV_Profiles"), ListView).Items.Count
+            Dim cancel = Answer(Function(f) f IsNot w AndAlso All(f).Any(Function(k) k.Text = "Cancel"), Sub(f) CType(Find(f, "Cancel"), Button).PerformClick())
+            CType(Find(w, "Button_MinMaxProfiles"), Button).PerformClick() ' the profiles shown
+            CType(Find(w, "Button_SaveProfile"), Button).PerformClick()
+            Assert.False(cancel.Enabled)
+            Assert.Equal(profiles, CType(Find(w, "LV_Profiles"), ListView).Items.Count)
+            Find(w, "TextBox_Folderpath").Text = rules
+            CType(Find(w, "RButton_RuleFilename"), RadioButton).Checked = True
+            Find(w, "TextBox_RuleFilename").Text = "$(DATETIME)$"
+            CType(Find(w, "Button_Go"), Button).PerformClick()
+            Assert.True(Host.WaitFor(Function() Directory.GetFiles(rules).Length = 2))
+            Using x As New jaltaVel.frmSaveWizard()
+                x.SetListOfExportDocumentIdentifiers(New List(Of String) From {"DOC0000001"})
+                Assert.Equal("DOC0000001", CType(Find(x, "LV_Docs"), ListView).Items(0).Text)
+            End Using
         End Using
     End Sub
 
@@ -237,7 +267,7 @@ Public Class DocumentTests
             Assert.True(Host.WaitFor(Function() Label(h, "_ToolStripLabel1").StartsWith("Filename: (Document_")))
             Dim before = Label(h, "_ToolStripLabel1")
             Dim rename = Sub(name As String)
-                             Answer(Function(f) f.Text = "Enter New Filename", Sub(f)
+                             Answer(Function(f) All(f).Any(Function(k) k.Text = "Enter New Filename"), Sub(f)
                                                                                    All(f).OfType(Of TextBox).First().Text = name
                                                                                    CType(Find(f, "OK"), Button).PerformClick()
                                                                                End Sub)
@@ -263,6 +293,7 @@ Public Class DocumentTests
             Dim before = Directory.GetFiles(twain, "*.png").Length
             Dim n = Docs(h)
             Dim log = Host.Capture(Sub() Assert.Equal("", h.Send("twain.source.acquire", id)))
+            Assert.Equal(0, h.Returned)
             Assert.Contains("twain: DTWAIN_SelectSourceByNameW(B)", log)
             Assert.Equal(before + 1, Directory.GetFiles(twain, "*.png").Length)
             Assert.True(Host.WaitFor(Function() Docs(h) = n + 1))
@@ -272,7 +303,7 @@ Public Class DocumentTests
             Try
                 Assert.Equal("", h.Send("twain.source.getlist"))
                 Assert.Equal("Twain scanner not ready", h.Send("twain.source.acquire", id))
-                Assert.Equal(-1, id)
+                Assert.Equal({-1, -5}, {id, h.Returned})
             Finally
                 Environment.SetEnvironmentVariable("DTWAIN_SOURCES", sources)
             End Try

@@ -144,6 +144,9 @@ Public Class ScreenTests
             Click(p, "Button_ScanModes")
             Click(p, "ButtonBookmode")
             Assert.True(dlg.Visible And features(13) = 1)
+            Dim slider = CType(F(dlg, "Sceye_VerticalSliderBookTime"), jaltaVel.sceye_VerticalSlider)
+            slider.SetValueFromSliderPos(CInt(F(slider, "mMaxButtonLocation"))) ' dragged to the bottom: 1 s
+            Assert.Equal("1", Ctl(dlg, "BookmodeTimerTextBox").Text)
             Click(dlg, "ToggleButtonBookScan")
             Assert.True(Host.WaitFor(Function() Pages(h) >= 2, 5000))
             Dim slow As New SlowFrames(h), n As Integer = Pages(h) + 1
@@ -342,11 +345,13 @@ Public Class ScreenTests
             Assert.True(Host.WaitFor(Function() CType(F(sc, "ToolStripLabel3"), ToolStripItem).Text = "(Page 2/2)"))
             Assert.Equal("Filename: (" & name & ")", CType(F(sc, "ToolStripLabel1"), ToolStripItem).Text)
             Assert.True(Ctl(sc, "Sceye_VeticalScroller1").Visible And Not Ctl(sc, "Sceye_VerticalSlider1").Visible)
-            For Each n In {"Sceye_VeticalScroller1", "Sceye_VerticalSlider1"} ' dragged to a quarter from the top
+            For Each n In {"Sceye_VeticalScroller1", "Sceye_VerticalSlider1"} ' dragged to a quarter from the top, then to three quarters
                 Dim slider As Object = F(sc, n)
-                slider.SetValueFromSliderPos(CInt(F(slider, "mMaxButtonLocation")) \ 4)
-                Assert.InRange(CInt(slider.GetValue()), 70, 80)
-                Assert.Equal(CInt(slider.GetValue()), F(Engine(h), If(n.Contains("Scroll"), "mScroll", "mZoom")))
+                For Each q In {1, 3}
+                    slider.SetValueFromSliderPos(CInt(F(slider, "mMaxButtonLocation")) * q \ 4)
+                    Assert.InRange(CInt(slider.GetValue()), 95 - 25 * q, 105 - 25 * q)
+                    Assert.Equal(CInt(slider.GetValue()), F(Engine(h), If(n.Contains("Scroll"), "mScroll", "mZoom")))
+                Next
             Next
             h.Send("doc.export")
             Click(Application.OpenForms.OfType(Of jaltaVel.frmSaveWizard)().Last(), "Button_Go")
