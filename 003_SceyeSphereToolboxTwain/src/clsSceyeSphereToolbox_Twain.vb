@@ -264,12 +264,10 @@ Public Class clsSceyeSphereToolbox_Twain
                 End If
 
 
-                ' The source is closed whatever DTWAIN_AcquireNativeEx returned, and the
-                ' acquisition array is destroyed in either case.
-                DTWAINAPI.DTWAIN_CloseSource(hSource)
-            Else
-                DTWAINAPI.DTWAIN_CloseSource(hSource)
             End If
+            ' The source is closed and the acquisition array destroyed whatever
+            ' DTWAIN_AcquireNativeEx returned.
+            DTWAINAPI.DTWAIN_CloseSource(hSource)
 
             DTWAINAPI.DTWAIN_DestroyAcquisitionArray(hArray, -1)
             ' This returns 0 once the source was selected, even if no page was saved.
