@@ -98,7 +98,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' Job 11: setvalue accepts 0..100, else -3; auto on/off set the camera's contrast to 20.
+    ' Job 11: setvalue accepts 0..100, else -3; auto on sets the camera's contrast to 20.
     <Fact>
     Public Sub ContrastAutoAndRange()
         Using h = Host.Start()
@@ -107,6 +107,7 @@ Public Class CommandTests
             Assert.Equal(100, Id(h, "sceye.contrast.getvalue"))
             Assert.Equal(0, Rc(h, "sceye.contrast.auto.on"))
             Assert.Equal(20, Id(h, "sceye.contrast.getvalue"))
+            Assert.Equal(0, Rc(h, "sceye.contrast.auto.off")) ' the stored auto setting is left off for later sessions
         End Using
     End Sub
 
