@@ -1,6 +1,5 @@
 Imports System
 Imports System.IO
-Imports System.Text
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.Runtime.InteropServices
@@ -38,12 +37,9 @@ Public Class clsSceyeSphereToolbox_Twain
     Public Function Init() As Integer
 
 
-        Dim strCSIDL_APPDATA As String
         ' Pages are saved under %AppData%\SceyeSphere\Twain. The folder is created when it is
         ' absent.
-        strCSIDL_APPDATA = Environment.GetEnvironmentVariable("AppData")
-        strCSIDL_APPDATA += "\SceyeSphere\Twain"
-        m_strHotfolderPath = strCSIDL_APPDATA
+        m_strHotfolderPath = Environment.GetEnvironmentVariable("AppData") + "\SceyeSphere\Twain"
 
         If Not Directory.Exists(m_strHotfolderPath) Then Directory.CreateDirectory(m_strHotfolderPath)
 
@@ -85,12 +81,11 @@ Public Class clsSceyeSphereToolbox_Twain
 
         iCount = DTWAINAPI.DTWAIN_ArrayGetCount(hSourceArray)
 
-        Dim strLabel As New StringBuilder()
         For i As Integer = 0 To iCount - 1
 
 
             Dim hSource As Integer = 0
-            DTWAINAPI.DTWAIN_ArrayGetAtLong(hSourceArray, CInt(i), hSource)
+            DTWAINAPI.DTWAIN_ArrayGetAtLong(hSourceArray, i, hSource)
             Dim sNameManuf As String
             Dim sNameProduct As String
             Dim sNameFamily As String
@@ -102,10 +97,6 @@ Public Class clsSceyeSphereToolbox_Twain
             DTWAINAPI.DTWAIN_GetSourceProductName(hSource, sNameProduct, 256)
             DTWAINAPI.DTWAIN_GetSourceProductFamily(hSource, sNameFamily, 256)
             DTWAINAPI.DTWAIN_GetSourceManufacturer(hSource, sNameManuf, 256)
-
-            Dim sScanCount As New StringBuilder()
-            Dim sUI As New StringBuilder()
-            Dim sTWAIN2 As New StringBuilder()
 
             sNameManuf = sNameManuf.Trim()
             ' Every trimmed name loses its last character. A name that trims to an empty string
@@ -146,7 +137,7 @@ Public Class clsSceyeSphereToolbox_Twain
         Dim hValueArray As Integer
         hValueArray = DTWAINAPI.DTWAIN_ArrayCreate(3, 1)
 
-        DTWAINAPI.DTWAIN_ArraySetAtFloat(hValueArray, 0, CType(aValue, Double))
+        DTWAINAPI.DTWAIN_ArraySetAtFloat(hValueArray, 0, aValue)
 
 
         DTWAINAPI.DTWAIN_SetCapValues(iSourceIndex, iCap, 6, hValueArray)
@@ -181,30 +172,29 @@ Public Class clsSceyeSphereToolbox_Twain
         If (iSourceIndex > m_SourcesList.Count - 1) Then Return -1
         If (iSourceIndex < 0) Then Return -1
 
-        Dim oSe As SourceEntry = m_SourcesList.Item(iSourceIndex)
-        strActiveSourceName = oSe.strSourceName
+        strActiveSourceName = m_SourcesList.Item(iSourceIndex).strSourceName
 
-        Dim bIsUI As Boolean = False
+        Dim bSourceSelected As Boolean = False
 
-        Dim olSe As List(Of SourceEntry)
-        Dim iLin As Integer = -1
+        Dim olSources As List(Of SourceEntry)
+        Dim hSource As Integer = -1
         ' This enumerates the sources again and replaces m_SourcesList, reusing the last filter.
         ' The chosen entry is matched by product name, so with duplicate names the first match
         ' wins. With no match, the method returns -1.
-        olSe = GetSourcesList(m_bWithSceye)
-        For Each ole As SourceEntry In olSe
-            If (ole.strSourceName = strActiveSourceName) Then
-                iLin = ole.iSource
-                bIsUI = True
+        olSources = GetSourcesList(m_bWithSceye)
+        For Each oEntry As SourceEntry In olSources
+            If (oEntry.strSourceName = strActiveSourceName) Then
+                hSource = oEntry.iSource
+                bSourceSelected = True
                 Exit For
             End If
         Next
 
-        If bIsUI AndAlso DTWAINAPI.DTWAIN_SelectSourceByNameW(strActiveSourceName) = 0 Then
-            bIsUI = False
+        If bSourceSelected AndAlso DTWAINAPI.DTWAIN_SelectSourceByNameW(strActiveSourceName) = 0 Then
+            bSourceSelected = False
         End If
 
-        If bIsUI Then
+        If bSourceSelected Then
 
             Dim hArray As Integer
 
@@ -212,7 +202,6 @@ Public Class clsSceyeSphereToolbox_Twain
             hArray = DTWAINAPI.DTWAIN_CreateAcquisitionArray()
 
 
-            Dim hSource As Integer = iLin
             Dim nResult As Integer = 0
             If (DTWAINAPI.DTWAIN_AcquireNativeEx(hSource, 2, 100, 1, 0, hArray, nResult) > 0) Then
 
@@ -284,11 +273,11 @@ Public Class clsSceyeSphereToolbox_Twain
         Dim strFileName As String = ""
         If (iIndex >= 0) Then
             strFileName = String.Format( _
-                        "Scan_{0:0000}{1:00}{2:00}-{3:00}{4:00}{5:00}_{6:000}" & ".png", dNow.Year, dNow.Month, dNow.Day,
+                        "Scan_{0:0000}{1:00}{2:00}-{3:00}{4:00}{5:00}_{6:000}.png", dNow.Year, dNow.Month, dNow.Day,
                     dNow.Hour, dNow.Minute, dNow.Second, iIndex)
         Else
             strFileName = String.Format(
-                      "Scan_{0:0000}{1:00}{2:00}-{3:00}{4:00}{5:00}" & ".png", dNow.Year, dNow.Month, dNow.Day,
+                      "Scan_{0:0000}{1:00}{2:00}-{3:00}{4:00}{5:00}.png", dNow.Year, dNow.Month, dNow.Day,
                   dNow.Hour, dNow.Minute, dNow.Second)
 
         End If
