@@ -6,7 +6,7 @@ Imports System
 Friend Enum ErrorCode As Integer
     NotSupported = -1
     NotInitialized = -2
-    ParamrError = -3
+    ParamError = -3
     LicenceError = -4
     InternalError = -5
 End Enum

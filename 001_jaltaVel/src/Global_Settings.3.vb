@@ -455,7 +455,7 @@ Partial Public Class Global_Settings
 
 #Region "3D Performance"
 
-    Private Sub RadioPerfomanceLow_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioPerfomanceLow.CheckedChanged
+    Private Sub RadioPerformanceLow_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioPerformanceLow.CheckedChanged
         RaiseEvent SendValueChangeCmd("FpsMs", "0")
         RaiseEvent SetGlobalSetting("Base|FpsMode", "0")
     End Sub
@@ -475,7 +475,7 @@ Partial Public Class Global_Settings
 
         Select Case fpsMode
             Case "0"
-                RadioPerfomanceLow.Checked = True
+                RadioPerformanceLow.Checked = True
             Case "1"
                 RadioPerformanceMedium.Checked = True
             Case "2"
@@ -648,7 +648,7 @@ Partial Public Class Global_Settings
     End Function
 
     Public Delegate Sub VerifyULicsEventHandler(ByRef bAutoscan As Boolean, ByRef bPDFPlus As Boolean)
-    Public Delegate Sub AquireValueEventHandler(ByVal strValueName As String, ByRef strValue As String)
+    Public Delegate Sub AcquireValueEventHandler(ByVal strValueName As String, ByRef strValue As String)
 
     ''' <summary>
     ''' Example: "SC_511_M8MS_36E7ED2D". Character 5 is "1", so it shows 5 Megapixel ("X" would mean
@@ -706,7 +706,7 @@ Partial Public Class Global_Settings
         CB_prof_PDFplus.Checked = bPDFplus
 
         Dim strSceyeSoftwareState As String = ""
-        RaiseEvent AquireValue("sceye.software.state", strSceyeSoftwareState)
+        RaiseEvent AcquireValue("sceye.software.state", strSceyeSoftwareState)
 
         If strSceyeSoftwareState.Trim.Length <> 0 Then
             sceye_state_label.Visible = True

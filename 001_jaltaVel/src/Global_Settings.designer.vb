@@ -23,7 +23,7 @@ Partial Class Global_Settings
         Me.GroupBox13 = New System.Windows.Forms.GroupBox
         Me.RadioPerformanceHigh = New System.Windows.Forms.RadioButton
         Me.RadioPerformanceMedium = New System.Windows.Forms.RadioButton
-        Me.RadioPerfomanceLow = New System.Windows.Forms.RadioButton
+        Me.RadioPerformanceLow = New System.Windows.Forms.RadioButton
         Me.RadioRenderOpenGl = New System.Windows.Forms.RadioButton
         Me.TextureCountLabel = New System.Windows.Forms.Label
         Me.TextureCountTrackBar1 = New System.Windows.Forms.TrackBar
@@ -302,7 +302,7 @@ Partial Class Global_Settings
         'GroupBox13
         Me.GroupBox13.Controls.Add(Me.RadioPerformanceHigh)
         Me.GroupBox13.Controls.Add(Me.RadioPerformanceMedium)
-        Me.GroupBox13.Controls.Add(Me.RadioPerfomanceLow)
+        Me.GroupBox13.Controls.Add(Me.RadioPerformanceLow)
         Me.GroupBox13.Location = New System.Drawing.Point(270, 19)
         Me.GroupBox13.Name = "GroupBox13"
         Me.GroupBox13.Size = New System.Drawing.Size(240, 105)
@@ -328,15 +328,15 @@ Partial Class Global_Settings
         Me.RadioPerformanceMedium.TabStop = True
         Me.RadioPerformanceMedium.Text = "Medium"
         Me.RadioPerformanceMedium.UseVisualStyleBackColor = True
-        'RadioPerfomanceLow
-        Me.RadioPerfomanceLow.AutoSize = True
-        Me.RadioPerfomanceLow.Location = New System.Drawing.Point(7, 27)
-        Me.RadioPerfomanceLow.Name = "RadioPerfomanceLow"
-        Me.RadioPerfomanceLow.Size = New System.Drawing.Size(45, 17)
-        Me.RadioPerfomanceLow.TabIndex = 0
-        Me.RadioPerfomanceLow.TabStop = True
-        Me.RadioPerfomanceLow.Text = "Low"
-        Me.RadioPerfomanceLow.UseVisualStyleBackColor = True
+        'RadioPerformanceLow
+        Me.RadioPerformanceLow.AutoSize = True
+        Me.RadioPerformanceLow.Location = New System.Drawing.Point(7, 27)
+        Me.RadioPerformanceLow.Name = "RadioPerformanceLow"
+        Me.RadioPerformanceLow.Size = New System.Drawing.Size(45, 17)
+        Me.RadioPerformanceLow.TabIndex = 0
+        Me.RadioPerformanceLow.TabStop = True
+        Me.RadioPerformanceLow.Text = "Low"
+        Me.RadioPerformanceLow.UseVisualStyleBackColor = True
         'RadioRenderOpenGl
         Me.RadioRenderOpenGl.AutoSize = True
         Me.RadioRenderOpenGl.Location = New System.Drawing.Point(166, 85)

@@ -58,7 +58,7 @@ Partial Public Class Global_Settings
     Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
     Friend WithEvents RadioPerformanceHigh As System.Windows.Forms.RadioButton
     Friend WithEvents RadioPerformanceMedium As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioPerfomanceLow As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioPerformanceLow As System.Windows.Forms.RadioButton
     Friend WithEvents sceye_state_label As System.Windows.Forms.Label
     Friend WithEvents RadioRenderDirect3D As System.Windows.Forms.RadioButton
     Friend WithEvents RadioRenderOpenGl As System.Windows.Forms.RadioButton
@@ -71,7 +71,7 @@ Partial Public Class Global_Settings
     ''' </summary>
     Public Event SendCmd As SendCmdEventHandler
     Public Event SendValueChangeCmd As SendValueChangeCmdEventHandler
-    Public Event AquireValue As AquireValueEventHandler
+    Public Event AcquireValue As AcquireValueEventHandler
     Public Event SetGlobalSetting As SetGlobalSettingEventHandler
     Public Event GetGlobalSetting As GetGlobalSettingEventHandler
     Public Event IsSceyePresent As IsSceyePresentEventHandler

@@ -33,7 +33,7 @@ Partial Class SphereControl
         Me.ToolStripLabelExportDlg = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripProgressBarGeneralProgress = New System.Windows.Forms.ToolStripProgressBar()
         Me.PanelZoom = New System.Windows.Forms.Panel()
-        Me.Sceye_VeticalScroller1 = New jaltaVel.sceye_VerticalScroller()
+        Me.Sceye_VerticalScroller1 = New jaltaVel.sceye_VerticalScroller()
         Me.Sceye_VerticalSlider1 = New jaltaVel.sceye_VerticalSlider()
         Me.PanelSceyeSpherePanel = New System.Windows.Forms.Panel()
         Me.TableLayoutPanel1.SuspendLayout()
@@ -163,7 +163,7 @@ Partial Class SphereControl
         'PanelZoom
         '
         Me.PanelZoom.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(50, Byte), Integer))
-        Me.PanelZoom.Controls.Add(Me.Sceye_VeticalScroller1)
+        Me.PanelZoom.Controls.Add(Me.Sceye_VerticalScroller1)
         Me.PanelZoom.Controls.Add(Me.Sceye_VerticalSlider1)
         Me.PanelZoom.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanelZoom.Location = New System.Drawing.Point(1042, 0)
@@ -172,17 +172,17 @@ Partial Class SphereControl
         Me.PanelZoom.Size = New System.Drawing.Size(50, 656)
         Me.PanelZoom.TabIndex = 4
         '
-        'Sceye_VeticalScroller1
+        'Sceye_VerticalScroller1
         '
-        Me.Sceye_VeticalScroller1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.Sceye_VerticalScroller1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Sceye_VeticalScroller1.Location = New System.Drawing.Point(5, 8)
-        Me.Sceye_VeticalScroller1.Margin = New System.Windows.Forms.Padding(4)
-        Me.Sceye_VeticalScroller1.Name = "Sceye_VeticalScroller1"
-        Me.Sceye_VeticalScroller1.Size = New System.Drawing.Size(40, 648)
-        Me.Sceye_VeticalScroller1.TabIndex = 1
-        Me.Sceye_VeticalScroller1.Visible = False
+        Me.Sceye_VerticalScroller1.Location = New System.Drawing.Point(5, 8)
+        Me.Sceye_VerticalScroller1.Margin = New System.Windows.Forms.Padding(4)
+        Me.Sceye_VerticalScroller1.Name = "Sceye_VerticalScroller1"
+        Me.Sceye_VerticalScroller1.Size = New System.Drawing.Size(40, 648)
+        Me.Sceye_VerticalScroller1.TabIndex = 1
+        Me.Sceye_VerticalScroller1.Visible = False
         '
         'Sceye_VerticalSlider1
         '
@@ -230,7 +230,7 @@ Partial Class SphereControl
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ToolPanel As System.Windows.Forms.Panel
     Friend WithEvents PanelZoom As System.Windows.Forms.Panel
-    Friend WithEvents Sceye_VeticalScroller1 As jaltaVel.sceye_VerticalScroller
+    Friend WithEvents Sceye_VerticalScroller1 As jaltaVel.sceye_VerticalScroller
     Friend WithEvents Sceye_VerticalSlider1 As jaltaVel.sceye_VerticalSlider
     Friend WithEvents PanelSceyeSpherePanel As System.Windows.Forms.Panel
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip

@@ -317,7 +317,7 @@ Public Class SphereControl
 
 
     Private Sub HandleTwainAcquire(ByRef errorCode As Integer) Handles mCmdSplit.TwainAcquire
-        TwainAquire(True, errorCode)
+        TwainAcquire(True, errorCode)
     End Sub
 
     Private Sub HandleRename() Handles mCmdSplit.Rename
@@ -605,7 +605,7 @@ Public Class SphereControl
     ''' errorCode is written only when the scan returns a negative value. On success the caller's
     ''' value is left as it was. When extern is True, no message box is shown.
     ''' </summary>
-    Private Sub TwainAquire(ByVal [extern] As Boolean, ByRef errorCode As Integer)
+    Private Sub TwainAcquire(ByVal [extern] As Boolean, ByRef errorCode As Integer)
         If mTwainEnabled = True Then
             If mTwain IsNot Nothing Then
                 Dim err As Integer
@@ -622,9 +622,9 @@ Public Class SphereControl
     End Sub
 
 
-    Private Sub HandleTwainAquire() Handles mSceyeSpherePanel.TwainAquire
+    Private Sub HandleTwainAcquire() Handles mSceyeSpherePanel.TwainAcquire
         ' 99 is passed only to fill the ByRef parameter. The caller never reads the result.
-        TwainAquire(False, 99)
+        TwainAcquire(False, 99)
     End Sub
 #End Region
     ''' <summary>
@@ -684,7 +684,7 @@ Public Class SphereControl
     End Sub
 
 
-    Private Sub HandleAquireValue(ByVal strValueName As String, ByRef strValue As String) Handles mSceyeSpherePanel.AquireValue
+    Private Sub HandleAcquireValue(ByVal strValueName As String, ByRef strValue As String) Handles mSceyeSpherePanel.AcquireValue
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & "strValueName: " & strValueName)
         If m3DPanel Is Nothing Then
             mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " m3DPanel Is Nothing Then")
@@ -709,8 +709,8 @@ Public Class SphereControl
     Private Sub HandleScrollSliderUpdate(ByVal pos As Integer, ByVal max As Integer) Handles m3DPanel.ScrollSliderPosChanged
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name)
         If Sceye_VerticalSlider1 IsNot Nothing Then
-            Sceye_VeticalScroller1.SetRange(0, max)
-            Sceye_VeticalScroller1.SetSliderPosFromValue(pos)
+            Sceye_VerticalScroller1.SetRange(0, max)
+            Sceye_VerticalScroller1.SetSliderPosFromValue(pos)
         End If
     End Sub
 
@@ -722,11 +722,11 @@ Public Class SphereControl
             Select Case viewMode
                 Case 0
                     Sceye_VerticalSlider1.Visible = False
-                    Sceye_VeticalScroller1.Visible = True
+                    Sceye_VerticalScroller1.Visible = True
                 Case 1
 
                     Sceye_VerticalSlider1.Visible = True
-                    Sceye_VeticalScroller1.Visible = False
+                    Sceye_VerticalScroller1.Visible = False
                 Case Else
             End Select
 
@@ -742,7 +742,7 @@ Public Class SphereControl
         m3DPanel.SetZoomPos(value)
     End Sub
 
-    Private Sub HandleScrollSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VeticalScroller1.ValueChanged
+    Private Sub HandleScrollSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VerticalScroller1.ValueChanged
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name)
         If m3DPanel Is Nothing Then
             Exit Sub

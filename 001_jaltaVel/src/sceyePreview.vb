@@ -205,7 +205,7 @@ Public Class sceyePreview
     ''' </summary>
     ''' <param name="value"></param>
     ''' <remarks></remarks>
-    Public Sub SetBrighness(ByVal value As Integer)
+    Public Sub SetBrightness(ByVal value As Integer)
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         ' Ignored until the constructor has finished initialising the camera.

@@ -15,7 +15,7 @@ Public Class sceyeSphere_3D_Panel
     Private WithEvents mInputMgr As clsInputManager
     Private WithEvents mResizeEndTimer As System.Windows.Forms.Timer
     Private WithEvents mEventTimer As System.Windows.Forms.Timer
-    Private WithEvents mExportPorgress As frmExportProgress
+    Private WithEvents mExportProgress As frmExportProgress
     Private mTouchUpPoint As Point
     Private mInternal3DTouchEnabled As Boolean
     Private mExternal3DTouchEnabled As Boolean
@@ -105,7 +105,7 @@ Public Class sceyeSphere_3D_Panel
         Me.mInternal3DTouchEnabled = True
         Me.mExternal3DTouchEnabled = True
 
-        mExportPorgress = Nothing
+        mExportProgress = Nothing
 
     End Sub
 
@@ -147,7 +147,7 @@ Public Class sceyeSphere_3D_Panel
         mSceyeSphere = New clsSceyeSphere(strLicence, sAppPath, sCacheDir, debug)
 
 
-        mExportPorgress = New frmExportProgress(mSceyeSphere)
+        mExportProgress = New frmExportProgress(mSceyeSphere)
 
 
         ' The engine renders into Panel1's window handle, so the handle must exist before this
@@ -217,8 +217,8 @@ Public Class sceyeSphere_3D_Panel
     End Function
 
     Public Sub RestartExportGeneralProgress()
-        If Not (mExportPorgress Is Nothing) Then
-            mExportPorgress.RestartGeneralProgress()
+        If Not (mExportProgress Is Nothing) Then
+            mExportProgress.RestartGeneralProgress()
         End If
 
     End Sub
@@ -269,14 +269,14 @@ Public Class sceyeSphere_3D_Panel
 
     Public Event GeneralProgressUpdated(ByVal maxVal As Integer, ByVal progress As Integer, ByVal hide As Boolean)
 
-    Private Sub HandleGeneralProgressUpdate(ByVal max As Integer, ByVal progress As Integer, ByVal hide As Boolean) Handles mExportPorgress.GeneralProgressUpdated
+    Private Sub HandleGeneralProgressUpdate(ByVal max As Integer, ByVal progress As Integer, ByVal hide As Boolean) Handles mExportProgress.GeneralProgressUpdated
         RaiseEvent GeneralProgressUpdated(max, progress, hide)
     End Sub
 
     Public Sub ShowExportDialog()
 
-        If Not (mExportPorgress Is Nothing) Then
-            mExportPorgress.Show()
+        If Not (mExportProgress Is Nothing) Then
+            mExportProgress.Show()
         End If
 
     End Sub
@@ -817,7 +817,7 @@ Public Class sceyeSphere_3D_Panel
 
                 Select Case strCmd
                     Case "Sceye.Brightness"
-                        mSceyePreview.SetBrighness(strValue)
+                        mSceyePreview.SetBrightness(strValue)
                     Case "Sceye.Contrast"
                         mSceyePreview.SetContrast(strValue)
 

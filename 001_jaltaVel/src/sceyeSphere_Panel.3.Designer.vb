@@ -26,7 +26,7 @@ Partial Class sceyeSphere_Panel
     Public Event ChangeColor As ChangeColorEventHandler
     Public Event SendCmd As SendCmdEventHandler
     Public Event SendValueChangeCmd As SendValueChangeCmdEventHandler
-    Public Event AquireValue As AquireValueEventHandler
+    Public Event AcquireValue As AcquireValueEventHandler
     Public Event SetGlobalSetting As SetGlobalSettingEventHandler
     Public Event GetGlobalSetting As GetGlobalSettingEventHandler
     Public Event SetInternalTouch As SetInternalTouchEventHandler
@@ -36,7 +36,7 @@ Partial Class sceyeSphere_Panel
     Public Event UpdateTwainSourcesList As UpdateTwainSourcesListEventHandler
     Public Event BookModeDisabled As BookModeDisabledEventHandler
     Public Event ShowImportDialog As ShowImportDialogEventHandler
-    Public Event TwainAquire As TwainAquireEventHandler
+    Public Event TwainAcquire As TwainAcquireEventHandler
     Public Event SphereNotification As SphereNotificationEventHandler
 
     Public Sub New()
@@ -139,9 +139,9 @@ Partial Class sceyeSphere_Panel
         End If
     End Sub
 
-    Private Sub HandleAquireValueSetting(strValueName As String, ByRef strValue As String) Handles GlobalSettingsDlg.AquireValue
+    Private Sub HandleAcquireValueSetting(strValueName As String, ByRef strValue As String) Handles GlobalSettingsDlg.AcquireValue
         If Not mbClosing Then
-            RaiseEvent AquireValue(strValueName, strValue)
+            RaiseEvent AcquireValue(strValueName, strValue)
         End If
     End Sub
 

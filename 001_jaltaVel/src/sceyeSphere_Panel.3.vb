@@ -147,7 +147,7 @@ Partial Public Class sceyeSphere_Panel
         Dim strValue As String = ""
         Dim bSuccess As Boolean = False
 
-        RaiseEvent AquireValue("Sceye.Connection.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Connection.State", strValue)
 
         ' With no handler, strValue stays "" and book mode is refused. Only connection state "3"
         ' is accepted.
@@ -156,7 +156,7 @@ Partial Public Class sceyeSphere_Panel
         End If
         ' strValue still holds "3" from the previous query. If no handler overwrites it, the A3
         ' check fails.
-        RaiseEvent AquireValue("Sceye.A3.State", strValue)
+        RaiseEvent AcquireValue("Sceye.A3.State", strValue)
         If strValue <> "True" Then
             MsgBox(strA3Msg, CType(MsgBoxStyle.OkOnly, MsgBoxStyle), strA3Title)
             Return False
@@ -197,8 +197,8 @@ Partial Public Class sceyeSphere_Panel
     ''' <summary>
     ''' strValue is passed by reference, so the host's reply reaches the book dialog.
     ''' </summary>
-    Private Sub HandleAquireValue(ByVal strValueName As String, ByRef strValue As String) Handles mBookmodeDlg.AquireValue
-        RaiseEvent AquireValue(strValueName, strValue)
+    Private Sub HandleAcquireValue(ByVal strValueName As String, ByRef strValue As String) Handles mBookmodeDlg.AcquireValue
+        RaiseEvent AcquireValue(strValueName, strValue)
     End Sub
 
     Private Sub HandleSendValue(ByVal strCmd As String) Handles mBookmodeDlg.SendCmd
@@ -306,7 +306,7 @@ Partial Public Class sceyeSphere_Panel
                 ProgressBarTimerTime.Value = 0
                 Console.WriteLine("TimerScan")
                 Dim strScanState As String = ""
-                RaiseEvent AquireValue("Sceye.Scan.State", strScanState)
+                RaiseEvent AcquireValue("Sceye.Scan.State", strScanState)
                 ' A "True" scan state stops the timed run and releases the toggle instead of
                 ' triggering another scan.
                 If strScanState = "True" Then
@@ -439,7 +439,7 @@ Partial Public Class sceyeSphere_Panel
         'exec scan
         Dim strTmp As String = ""
 
-        RaiseEvent AquireValue("Sceye.Connection.State", strTmp)
+        RaiseEvent AcquireValue("Sceye.Connection.State", strTmp)
         If strTmp = "3" Then
         End If
         RaiseEvent SendCmd("Sceye.TriggerScan")
@@ -458,7 +458,7 @@ Partial Public Class sceyeSphere_Panel
 
 
 
-        RaiseEvent AquireValue("Sceye.Laser.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Laser.State", strValue)
         ' Any reply other than "0", including "", counts as on.
         If strValue = "0" Then
             SetLaserState(False)
@@ -466,7 +466,7 @@ Partial Public Class sceyeSphere_Panel
             SetLaserState(True)
         End If
 
-        RaiseEvent AquireValue("Sceye.Light.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Light.State", strValue)
         If strValue = "0" Then
             SetLightState(False)
         Else
@@ -474,7 +474,7 @@ Partial Public Class sceyeSphere_Panel
         End If
 
 
-        RaiseEvent AquireValue("Sceye.Autocrop.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Autocrop.State", strValue)
         ' Only "0", "1" and "3" are mapped. Any other reply leaves the crop state unchanged.
         Select Case strValue
             Case "0"
@@ -485,7 +485,7 @@ Partial Public Class sceyeSphere_Panel
                 SetAutocroptate(3) 'autosize
         End Select
 
-        RaiseEvent AquireValue("Sceye.ColorMode.State", strValue)
+        RaiseEvent AcquireValue("Sceye.ColorMode.State", strValue)
         Select Case strValue
             Case "1"
                 SetColourState(1)
@@ -495,13 +495,13 @@ Partial Public Class sceyeSphere_Panel
                 SetColourState(3)
         End Select
 
-        RaiseEvent AquireValue("Sceye.SaveDPI.State", strValue)
+        RaiseEvent AcquireValue("Sceye.SaveDPI.State", strValue)
         If strValue.Trim().Length <> 0 Then
             ' CType throws on a non-empty, non-numeric reply. Only empty or blank text is skipped.
             SetDPIState(CType(strValue, Integer))
         End If
 
-        RaiseEvent AquireValue("Sceye.Filter.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Filter.State", strValue)
         ' Only the exact text "True" enables the filter.
         If strValue = "True" Then
             SetTextFilterState(True)
@@ -509,7 +509,7 @@ Partial Public Class sceyeSphere_Panel
             SetTextFilterState(False)
         End If
 
-        RaiseEvent AquireValue("Sceye.Rotation.State", strValue)
+        RaiseEvent AcquireValue("Sceye.Rotation.State", strValue)
         Select Case strValue
             Case "1"
                 SetRotateState(1)
@@ -581,7 +581,7 @@ Partial Public Class sceyeSphere_Panel
         Dim strValue As String = ""
         Dim iValue As Integer = 0
         If Not mbClosing Then
-            RaiseEvent AquireValue("Sceye.Brightness.State", strValue)
+            RaiseEvent AcquireValue("Sceye.Brightness.State", strValue)
             If Not strValue Is Nothing Then
                 If strValue.Trim().Length > 0 Then
                     If IsNumeric(strValue) Then

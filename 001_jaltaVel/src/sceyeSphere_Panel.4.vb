@@ -11,22 +11,22 @@ Partial Public Class sceyeSphere_Panel
         If mbClosing = True Then Exit Sub
 
 
-        ' Each AquireValue handler is expected to write its answer into m_Value. The same variable
+        ' Each AcquireValue handler is expected to write its answer into m_Value. The same variable
         ' is reused for every query, so a handler that leaves it untouched passes on the previous
         ' answer.
         Dim m_Value As String = ""
 
-        RaiseEvent AquireValue("Sceye.Contrast.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.Contrast.State", m_Value)
 
         ' CInt throws on empty or non-numeric text, so the contrast and brightness replies must be
         ' whole numbers.
         Sceye_ContrastSlider.SetSliderPosFromValue(CInt(m_Value))
 
-        RaiseEvent AquireValue("Sceye.Brightness.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.Brightness.State", m_Value)
 
         Sceye_BrightnessSlider.SetSliderPosFromValue(CInt(m_Value))
 
-        RaiseEvent AquireValue("Sceye.AutoBrightness.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.AutoBrightness.State", m_Value)
 
         ' Auto brightness arrives as "True" or "False". Any other reply is treated as on (state
         ' 1).
@@ -39,7 +39,7 @@ Partial Public Class sceyeSphere_Panel
                 SetAutoBrightnessState(1)
         End Select
 
-        RaiseEvent AquireValue("Sceye.AutoContrast.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.AutoContrast.State", m_Value)
 
         ' Auto contrast arrives as "0" or "1", with "1" giving state 1 and "0" giving state 2. Any
         ' other reply is treated as state 1.
@@ -222,7 +222,7 @@ Partial Public Class sceyeSphere_Panel
         ' Landscape needs the A3 state to be exactly "True". Any other reply, including none,
         ' shows the A3 message and leaves the rotation and the buttons unchanged. Left rotation
         ' has no such check.
-        RaiseEvent AquireValue("Sceye.A3.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.A3.State", m_Value)
 
         If m_Value <> "True" Then
             MsgBox(strA3Msg, , strA3Title)
@@ -243,7 +243,7 @@ Partial Public Class sceyeSphere_Panel
         Dim m_Value As String = ""
 
         ' This uses the same A3 gate as landscape.
-        RaiseEvent AquireValue("Sceye.A3.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.A3.State", m_Value)
 
         If m_Value <> "True" Then
             MsgBox(strA3Msg, , strA3Title)
@@ -334,7 +334,7 @@ Partial Public Class sceyeSphere_Panel
     Public Sub Export()
         If mbClosing = True Then Exit Sub
         Dim CurrentDocPath As String = ""
-        RaiseEvent AquireValue("CurrentDocFilename", CurrentDocPath)
+        RaiseEvent AcquireValue("CurrentDocFilename", CurrentDocPath)
 
         Dim dlg = New SaveFileDialog
         dlg.Filter = "Tiff File|*.tiff"
@@ -371,7 +371,7 @@ Partial Public Class sceyeSphere_Panel
     Private Sub ButtonTif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If mbClosing = True Then Exit Sub
         Dim CurrentDocPath As String = ""
-        RaiseEvent AquireValue("CurrentDocFilename", CurrentDocPath)
+        RaiseEvent AcquireValue("CurrentDocFilename", CurrentDocPath)
 
         Dim dlg = New SaveFileDialog
         dlg.Filter = "Tiff File|*.tiff"
@@ -554,8 +554,8 @@ Partial Public Class sceyeSphere_Panel
             MsgBox("Twain not avaible when app is attached to debugger")
             Exit Sub
         End If
-        ' TwainAquire is raised only when the licence check returns True.
-        If FreeLicenceOK(True) Then RaiseEvent TwainAquire()
+        ' TwainAcquire is raised only when the licence check returns True.
+        If FreeLicenceOK(True) Then RaiseEvent TwainAcquire()
     End Sub
 
 

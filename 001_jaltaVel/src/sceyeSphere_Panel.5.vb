@@ -7,7 +7,7 @@ Partial Public Class sceyeSphere_Panel
     ''' Delegates with ByRef parameters let the host's handler fill values that the raising code
     ''' then reads.
     ''' </summary>
-    Public Delegate Sub AquireValueEventHandler(ByVal strValueName As String, ByRef strValue As String)
+    Public Delegate Sub AcquireValueEventHandler(ByVal strValueName As String, ByRef strValue As String)
     Public Delegate Sub BookModeDisabledEventHandler()
     Public Delegate Sub ChangeColorEventHandler(ByVal NewColor As Color)
     Public Delegate Sub GetGlobalSettingEventHandler(ByVal strName As String, ByRef strValue As String)
@@ -20,7 +20,7 @@ Partial Public Class sceyeSphere_Panel
     Public Delegate Sub ShowImportDialogEventHandler()
     Public Delegate Sub SphereNotificationEventHandler(ByVal notification As String)
     Public Delegate Sub ToggleHotFolderEventHandler(ByVal demo As Boolean)
-    Public Delegate Sub TwainAquireEventHandler()
+    Public Delegate Sub TwainAcquireEventHandler()
     Public Delegate Sub UpdateTwainSourcesListEventHandler()
     Public Delegate Sub VerifyUlicsEventHandler(ByRef bAutoScan As Boolean, ByRef bPdfPlus As Boolean)
 

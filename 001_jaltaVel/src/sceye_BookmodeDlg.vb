@@ -4,7 +4,7 @@ Public Class sceye_BookmodeDlg
     'to handle the bookmode and timer stuff
 
     Public Event SendCmd(ByVal NewCmd As String)
-    Public Event AquireValue(ByVal strValueName As String, ByRef strValue As String)
+    Public Event AcquireValue(ByVal strValueName As String, ByRef strValue As String)
     Public Event RequestClose()
 
     Private mStrMinutesText As String
@@ -77,7 +77,7 @@ Public Class sceye_BookmodeDlg
             ProgressBarBookTime.Value = 0
             Console.WriteLine("BookScan")
             Dim strValue As String = ""
-            RaiseEvent AquireValue("Sceye.Scan.State", strValue)
+            RaiseEvent AcquireValue("Sceye.Scan.State", strValue)
 
             If (strValue = "True") Then
 

@@ -59,13 +59,13 @@ Partial Class sceye_VerticalScroller
         Me.PictureBox1.TabIndex = 2
         Me.PictureBox1.TabStop = False
         '
-        'sceye_VeticalScroller
+        'sceye_VerticalScroller
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Name = "sceye_VeticalScroller"
+        Me.Name = "sceye_VerticalScroller"
         Me.Size = New System.Drawing.Size(49, 406)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -197,7 +197,7 @@ Public Class DocumentTests
             Assert.True(Host.WaitFor(Function() Label(h, "_ToolStripLabel3") = "(Page 2/2)"))
             Export(h, dir, "RButton_Pdf")
             Dim bar = CType(Host.Field(h.Sphere, "_ToolStripProgressBarGeneralProgress"), ToolStripProgressBar)
-            Dim grid = CType(Find(CType(Host.Field(Host.Field(h.Sphere, "_m3DPanel"), "_mExportPorgress"), Form), "DataGridView1"), DataGridView)
+            Dim grid = CType(Find(CType(Host.Field(Host.Field(h.Sphere, "_m3DPanel"), "_mExportProgress"), Form), "DataGridView1"), DataGridView)
             Assert.True(Host.WaitFor(Function() bar.Visible AndAlso bar.Maximum = 2 AndAlso bar.Value = 2 AndAlso grid.Rows.Count = 2))
             Dim pdf = Assert.Single(Directory.GetFiles(dir))
             Assert.StartsWith("Document_", Path.GetFileName(pdf))

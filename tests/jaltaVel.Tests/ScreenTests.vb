@@ -296,7 +296,7 @@ Public Class ScreenTests
                                                 colour = Ctl(w, "ButtonColour3").BackColor
                                                 CType(F(w, "CB_OCR_list"), ComboBox).SelectedIndex = 9
                                                 CType(F(w, "TextureCountTrackBar1"), TrackBar).Value = 120
-                                                For Each r In {"RadioPerfomanceLow", "RadioRenderOpenGl", "RB_SCAN_SOUND_OFF"}
+                                                For Each r In {"RadioPerformanceLow", "RadioRenderOpenGl", "RB_SCAN_SOUND_OFF"}
                                                     CType(F(w, r), RadioButton).Checked = True
                                                 Next
                                                 Click(w, "Button3") ' Update licence
@@ -344,8 +344,8 @@ Public Class ScreenTests
             Dim name As String = Engine(h).GetStringInfo("CurrentDocFilename")
             Assert.True(Host.WaitFor(Function() CType(F(sc, "ToolStripLabel3"), ToolStripItem).Text = "(Page 2/2)"))
             Assert.Equal("Filename: (" & name & ")", CType(F(sc, "ToolStripLabel1"), ToolStripItem).Text)
-            Assert.True(Ctl(sc, "Sceye_VeticalScroller1").Visible And Not Ctl(sc, "Sceye_VerticalSlider1").Visible)
-            For Each n In {"Sceye_VeticalScroller1", "Sceye_VerticalSlider1"} ' dragged to a quarter from the top, then to three quarters
+            Assert.True(Ctl(sc, "Sceye_VerticalScroller1").Visible And Not Ctl(sc, "Sceye_VerticalSlider1").Visible)
+            For Each n In {"Sceye_VerticalScroller1", "Sceye_VerticalSlider1"} ' dragged to a quarter from the top, then to three quarters
                 Dim slider As Object = F(sc, n)
                 For Each q In {1, 3}
                     slider.SetValueFromSliderPos(CInt(F(slider, "mMaxButtonLocation")) * q \ 4)
@@ -358,7 +358,7 @@ Public Class ScreenTests
             Dim bar = CType(F(sc, "ToolStripProgressBarGeneralProgress"), ToolStripProgressBar), more = CType(F(sc, "ToolStripLabelExportDlg"), ToolStripItem)
             Assert.True(Host.WaitFor(Function() bar.Visible And more.Visible And bar.Maximum = 2))
             more.PerformClick()
-            Assert.True(Ctl(F(sc, "m3DPanel"), "mExportPorgress").Visible)
+            Assert.True(Ctl(F(sc, "m3DPanel"), "mExportProgress").Visible)
             Assert.True(Host.WaitFor(Function() IO.File.Exists(IO.Path.Combine(desk, name & ".tif"))))
         End Using
     End Sub
@@ -439,7 +439,7 @@ Public Class ScreenTests
             Next
             Assert.Equal({"Twain", "License Details", "License Details"}, seen.Take(3))
             h.Send("basic.exportprogress.show")
-            Assert.True(Ctl(F(h.Sphere, "m3DPanel"), "mExportPorgress").Visible)
+            Assert.True(Ctl(F(h.Sphere, "m3DPanel"), "mExportProgress").Visible)
             h.Send("basic.settings.twain")
             Assert.Equal(-3, h.Returned)
             h.Send("basic.settings.twain.hide")
