@@ -129,7 +129,7 @@ Partial Class sceyeSphere_Panel
         Return -1
     End Function
 
-    Private Sub HandleSndCmd(NewCmd As String) Handles GlobalSettingsDlg.SendCmd
+    Private Sub HandleSettingsSendCmd(NewCmd As String) Handles GlobalSettingsDlg.SendCmd
         RaiseEvent SendCmd(NewCmd)
     End Sub
 

@@ -22,12 +22,12 @@ Partial Public Class sceyeSphere_Panel
             RaiseEvent ChangeColor(BgColor)
         End If
     End Sub
-    Private Sub SetBgColorToControl(ByVal bgColor As Color, ByRef c As Control)
+    Private Sub SetBgColorToControl(ByVal bgColor As Color, ByRef parentControl As Control)
         ' Only direct children and their children are colored. Controls nested deeper keep their
         ' color.
-        For Each ButtonControl As Control In c.Controls
-            ButtonControl.BackColor = bgColor
-            For Each InnerControl As Control In ButtonControl.Controls
+        For Each ChildControl As Control In parentControl.Controls
+            ChildControl.BackColor = bgColor
+            For Each InnerControl As Control In ChildControl.Controls
                 InnerControl.BackColor = bgColor
             Next
         Next
@@ -44,7 +44,7 @@ Partial Public Class sceyeSphere_Panel
 
 #End Region
 
-#Region "HotFolder progres timer"
+#Region "HotFolder progress timer"
     ''' <summary>
     ''' Restarts the bar from zero. The tick handler does the stepping and the delayed hide.
     ''' </summary>
@@ -54,7 +54,7 @@ Partial Public Class sceyeSphere_Panel
         TimerHotFolderProgress.Enabled = True
     End Sub
 
-    Private Sub TimerProgressbar_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerHotFolderProgress.Tick
+    Private Sub TimerHotFolderProgress_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerHotFolderProgress.Tick
 
         If ProgressBarHotFolder.Visible Then
 
@@ -158,7 +158,7 @@ Partial Public Class sceyeSphere_Panel
         ' check fails.
         RaiseEvent AcquireValue("Sceye.A3.State", strValue)
         If strValue <> "True" Then
-            MsgBox(strA3Msg, CType(MsgBoxStyle.OkOnly, MsgBoxStyle), strA3Title)
+            MsgBox(strA3Msg, MsgBoxStyle.OkOnly, strA3Title)
             Return False
         End If
 
@@ -201,7 +201,7 @@ Partial Public Class sceyeSphere_Panel
         RaiseEvent AcquireValue(strValueName, strValue)
     End Sub
 
-    Private Sub HandleSendValue(ByVal strCmd As String) Handles mBookmodeDlg.SendCmd
+    Private Sub HandleBookDlgSendCmd(ByVal strCmd As String) Handles mBookmodeDlg.SendCmd
         RaiseEvent SendCmd(strCmd)
     End Sub
 
@@ -266,7 +266,7 @@ Partial Public Class sceyeSphere_Panel
         Return strTmp.Trim()
     End Function
 
-    Private Sub TimedScanVerticalSlider_ValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VerticalTimerTime.ValueChanged
+    Private Sub TimedScanVerticalSlider_ValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_VerticalTimerTime.ValueChanged
         mTimedScanSeconds = ConvertTrackBarValueToSeconds(value)
         TimedTimerTextBox.Text = GetTimeText(mTimedScanSeconds)
     End Sub
@@ -435,12 +435,12 @@ Partial Public Class sceyeSphere_Panel
         ShowMenu(TLP_Edit)
     End Sub
 
-    Private Sub Button_Scansettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ManualScan.Click
+    Private Sub Button_ManualScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ManualScan.Click
         'exec scan
-        Dim strTmp As String = ""
+        Dim strConnectionState As String = ""
 
-        RaiseEvent AcquireValue("Sceye.Connection.State", strTmp)
-        If strTmp = "3" Then
+        RaiseEvent AcquireValue("Sceye.Connection.State", strConnectionState)
+        If strConnectionState = "3" Then
         End If
         RaiseEvent SendCmd("Sceye.TriggerScan")
     End Sub
@@ -478,11 +478,11 @@ Partial Public Class sceyeSphere_Panel
         ' Only "0", "1" and "3" are mapped. Any other reply leaves the crop state unchanged.
         Select Case strValue
             Case "0"
-                SetAutocroptate(1) 'noncrop
+                SetAutocropState(1) 'noncrop
             Case "1"
-                SetAutocroptate(2) 'content
+                SetAutocropState(2) 'content
             Case "3"
-                SetAutocroptate(3) 'autosize
+                SetAutocropState(3) 'autosize
         End Select
 
         RaiseEvent AcquireValue("Sceye.ColorMode.State", strValue)
@@ -602,7 +602,7 @@ Partial Public Class sceyeSphere_Panel
     End Sub
     Private Sub ToggleButtonAutoBrightness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleButtonAutoBrightness.Click
         Const OFF As Boolean = False
-        Dim [ON] As Boolean = True
+        Const [ON] As Boolean = True
         If Not mbClosing Then
             Dim bState As Boolean = ToggleButtonAutoBrightness.GetToggleState()
             Select Case bState
@@ -656,7 +656,7 @@ Partial Public Class sceyeSphere_Panel
         End Select
     End Sub
 
-    Private Sub BrighnessSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_BrightnessSlider.ValueChanged
+    Private Sub BrightnessSliderValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_BrightnessSlider.ValueChanged
         HandleSettingsSendValueChangeCmd("Sceye.Brightness", CStr(value))
     End Sub
 #End Region
@@ -685,7 +685,7 @@ Partial Public Class sceyeSphere_Panel
 
     Private Sub ToggleButtonAutoContrast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleButtonAutoContrast.Click
         Const OFF As Boolean = False
-        Dim [ON] As Boolean = True
+        Const [ON] As Boolean = True
         If Not mbClosing Then
             Dim bState As Boolean = ToggleButtonAutoContrast.GetToggleState()
             Select Case bState
@@ -707,7 +707,7 @@ Partial Public Class sceyeSphere_Panel
     Private Sub ButtonAutoContrast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAutoContrast.Click
     End Sub
 
-    Private Sub ContrastSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_ContrastSlider.ValueChanged
+    Private Sub ContrastSliderValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_ContrastSlider.ValueChanged
         HandleSettingsSendValueChangeCmd("Sceye.Contrast", CStr(value))
     End Sub
 #End Region

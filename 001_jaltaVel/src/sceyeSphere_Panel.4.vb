@@ -11,26 +11,26 @@ Partial Public Class sceyeSphere_Panel
         If mbClosing = True Then Exit Sub
 
 
-        ' Each AcquireValue handler is expected to write its answer into m_Value. The same variable
+        ' Each AcquireValue handler is expected to write its answer into strValue. The same variable
         ' is reused for every query, so a handler that leaves it untouched passes on the previous
         ' answer.
-        Dim m_Value As String = ""
+        Dim strValue As String = ""
 
-        RaiseEvent AcquireValue("Sceye.Contrast.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.Contrast.State", strValue)
 
         ' CInt throws on empty or non-numeric text, so the contrast and brightness replies must be
         ' whole numbers.
-        Sceye_ContrastSlider.SetSliderPosFromValue(CInt(m_Value))
+        Sceye_ContrastSlider.SetSliderPosFromValue(CInt(strValue))
 
-        RaiseEvent AcquireValue("Sceye.Brightness.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.Brightness.State", strValue)
 
-        Sceye_BrightnessSlider.SetSliderPosFromValue(CInt(m_Value))
+        Sceye_BrightnessSlider.SetSliderPosFromValue(CInt(strValue))
 
-        RaiseEvent AcquireValue("Sceye.AutoBrightness.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.AutoBrightness.State", strValue)
 
         ' Auto brightness arrives as "True" or "False". Any other reply is treated as on (state
         ' 1).
-        Select Case m_Value
+        Select Case strValue
             Case "True"
                 SetAutoBrightnessState(1)
             Case "False"
@@ -39,11 +39,11 @@ Partial Public Class sceyeSphere_Panel
                 SetAutoBrightnessState(1)
         End Select
 
-        RaiseEvent AcquireValue("Sceye.AutoContrast.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.AutoContrast.State", strValue)
 
         ' Auto contrast arrives as "0" or "1", with "1" giving state 1 and "0" giving state 2. Any
         ' other reply is treated as state 1.
-        Select Case m_Value
+        Select Case strValue
             Case "0"
                 SetAutoContrastState(2)
             Case "1"
@@ -54,7 +54,7 @@ Partial Public Class sceyeSphere_Panel
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExitContrast.Click
+    Private Sub ButtonExitContrast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExitContrast.Click
         HideMenu(TLP_ContrastBrightness)
         ShowMenu(TLP_SceyeSettings)
     End Sub
@@ -67,19 +67,19 @@ Partial Public Class sceyeSphere_Panel
     Private Sub ButtonNoCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNoCrop.Click
         If mbClosing = True Then Exit Sub
         RaiseEvent SendCmd("Sceye.Autocrop.No")
-        SetAutocroptate(1)
+        SetAutocropState(1)
     End Sub
 
     Private Sub ButtonAutoCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAutoCrop.Click
         If mbClosing = True Then Exit Sub
         RaiseEvent SendCmd("Sceye.Autocrop.On")
-        SetAutocroptate(2)
+        SetAutocropState(2)
     End Sub
 
     Private Sub ButtonIntelliCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIntelliCrop.Click
         If mbClosing = True Then Exit Sub
         RaiseEvent SendCmd("Sceye.Autocrop.Intelligent")
-        SetAutocroptate(3)
+        SetAutocropState(3)
     End Sub
 
     Public Sub ColorModeBw()
@@ -116,8 +116,8 @@ Partial Public Class sceyeSphere_Panel
     ''' 1 is colour, 2 grey and 3 black and white. The selected button gets a 2-pixel border and the
     ''' others none. Any other value leaves the borders as they are.
     ''' </summary>
-    Private Sub SetColourState(ByVal CState As Int32)
-        Select Case CState
+    Private Sub SetColourState(ByVal state As Int32)
+        Select Case state
             Case 1
                 ButtonColour.FlatAppearance.BorderSize = 2
                 ButtonGrey.FlatAppearance.BorderSize = 0
@@ -137,8 +137,8 @@ Partial Public Class sceyeSphere_Panel
     ''' <summary>
     ''' 1 is no crop, 2 auto crop and 3 intelligent crop. Other values change nothing.
     ''' </summary>
-    Private Sub SetAutocroptate(ByVal CState As Int32)
-        Select Case CState
+    Private Sub SetAutocropState(ByVal state As Int32)
+        Select Case state
             Case 1
                 ButtonNoCrop.FlatAppearance.BorderSize = 2
                 ButtonAutoCrop.FlatAppearance.BorderSize = 0
@@ -217,14 +217,14 @@ Partial Public Class sceyeSphere_Panel
 
     Private Sub ButtonA3Quer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonA3Quer.Click
         If mbClosing = True Then Exit Sub
-        Dim m_Value As String = ""
+        Dim strValue As String = ""
 
         ' Landscape needs the A3 state to be exactly "True". Any other reply, including none,
         ' shows the A3 message and leaves the rotation and the buttons unchanged. Left rotation
         ' has no such check.
-        RaiseEvent AcquireValue("Sceye.A3.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.A3.State", strValue)
 
-        If m_Value <> "True" Then
+        If strValue <> "True" Then
             MsgBox(strA3Msg, , strA3Title)
             Exit Sub
         End If
@@ -240,12 +240,12 @@ Partial Public Class sceyeSphere_Panel
     End Sub
 
     Private Sub ButtonA3Right_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonA3Right.Click
-        Dim m_Value As String = ""
+        Dim strValue As String = ""
 
         ' This uses the same A3 gate as landscape.
-        RaiseEvent AcquireValue("Sceye.A3.State", m_Value)
+        RaiseEvent AcquireValue("Sceye.A3.State", strValue)
 
-        If m_Value <> "True" Then
+        If strValue <> "True" Then
             MsgBox(strA3Msg, , strA3Title)
             Exit Sub
         End If
@@ -345,9 +345,7 @@ Partial Public Class sceyeSphere_Panel
         ' ":", become "-".
         If CurrentDocPath.Trim.Length = 0 Then
             'new export:
-            Dim thisDateTime As New Date
-            thisDateTime = Date.Now
-            CurrentDocPath = thisDateTime & ".tiff"
+            CurrentDocPath = Date.Now & ".tiff"
 
             For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars
                 CurrentDocPath = CurrentDocPath.Replace(invalidChar, "-")
@@ -356,10 +354,9 @@ Partial Public Class sceyeSphere_Panel
 
 
         dlg.FileName = CurrentDocPath
-        Dim dlgResult As DialogResult = dlg.ShowDialog()
 
         ' Cancelling the dialog, or clearing the name, raises nothing.
-        If dlgResult = DialogResult.OK AndAlso dlg.FileName.Trim.Length > 0 Then
+        If dlg.ShowDialog() = DialogResult.OK AndAlso dlg.FileName.Trim.Length > 0 Then
 
             RaiseEvent SendValueChangeCmd("ExportDoc", dlg.FileName)
         End If
@@ -379,9 +376,7 @@ Partial Public Class sceyeSphere_Panel
 
         If CurrentDocPath.Trim.Length = 0 Then
             'new export:
-            Dim thisDateTime As New Date
-            thisDateTime = Date.Now
-            CurrentDocPath = thisDateTime & ".tiff"
+            CurrentDocPath = Date.Now & ".tiff"
 
             For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars
                 CurrentDocPath = CurrentDocPath.Replace(invalidChar, "-")
@@ -390,9 +385,8 @@ Partial Public Class sceyeSphere_Panel
 
 
         dlg.FileName = CurrentDocPath
-        Dim dlgResult As DialogResult = dlg.ShowDialog()
 
-        If dlgResult = DialogResult.OK AndAlso dlg.FileName.Trim.Length > 0 Then
+        If dlg.ShowDialog() = DialogResult.OK AndAlso dlg.FileName.Trim.Length > 0 Then
 
             RaiseEvent SendValueChangeCmd("ExportDoc", dlg.FileName)
         End If
@@ -565,17 +559,13 @@ Partial Public Class sceyeSphere_Panel
         Importdialog.AddExtension = True
 
         Importdialog.Filter = "tiff files (*.tiff)|*.tiff|tif files (*.tif)|*.tif|png files (*.png)|*.png|jpeg files (*.jpg)|*.jpg"
-        Dim strResult As String
         Dim strPath As String
-        Dim strValue As String
         ' Internal touch is switched off while the file dialog is open and back on after it
         ' closes, whether or not a file was picked.
         RaiseEvent SetInternalTouch(False)
 
         If Importdialog.ShowDialog(Me) = DialogResult.OK Then
             strPath = Importdialog.FileName
-            strResult = ""
-            strValue = ""
             ' The import dialog is raised and the begin notification is sent before the document
             ' is added.
             RaiseEvent ShowImportDialog()
@@ -632,7 +622,6 @@ Partial Public Class sceyeSphere_Panel
     ''' </summary>
     Private Sub InitRegistry(ByVal Folder As String, ByVal Section As String)
         Dim regKey As Microsoft.Win32.RegistryKey
-        Dim theValue As String = ""
         Try
             regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Telratro\sceye-sphere\" & Folder & "\" & Section, True)
             regKey.Close()
@@ -658,14 +647,14 @@ Partial Public Class sceyeSphere_Panel
         Save2Registry("Settings", "ThemeColor", "B", NewColor.B)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SceyeSettings.Click
+    Private Sub Button_SceyeSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SceyeSettings.Click
         HideMenu(TLP_Main)
         ' Settings are loaded while neither menu is visible, before the settings menu is shown.
         LoadSettings()
         ShowMenu(TLP_SceyeSettings)
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ScanModes.Click
+    Private Sub Button_ScanModes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ScanModes.Click
         HideMenu(TLP_Main)
         ShowMenu(TLP_Sceye)
     End Sub

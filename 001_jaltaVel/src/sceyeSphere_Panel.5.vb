@@ -19,7 +19,7 @@ Partial Public Class sceyeSphere_Panel
     Public Delegate Sub SetInternalTouchEventHandler(ByVal enable As Boolean)
     Public Delegate Sub ShowImportDialogEventHandler()
     Public Delegate Sub SphereNotificationEventHandler(ByVal notification As String)
-    Public Delegate Sub ToggleHotFolderEventHandler(ByVal demo As Boolean)
+    Public Delegate Sub ToggleHotFolderEventHandler(ByVal enable As Boolean)
     Public Delegate Sub TwainAcquireEventHandler()
     Public Delegate Sub UpdateTwainSourcesListEventHandler()
     Public Delegate Sub VerifyUlicsEventHandler(ByRef bAutoScan As Boolean, ByRef bPdfPlus As Boolean)

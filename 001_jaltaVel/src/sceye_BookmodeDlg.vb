@@ -90,7 +90,7 @@ Public Class sceye_BookmodeDlg
         End If
     End Sub
 
-    Private Sub BookModeVerticalSlider_ValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VerticalSliderBookTime.ValueChanged
+    Private Sub BookModeVerticalSlider_ValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_VerticalSliderBookTime.ValueChanged
         mBookScanSeconds = ConvertTrackBarValueToSeconds(value)
 
         BookmodeTimerTextBox.Text = GetTimeText(mBookScanSeconds)

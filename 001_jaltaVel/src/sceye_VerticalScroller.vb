@@ -15,13 +15,13 @@ Public Class sceye_VerticalScroller
     Dim mMaxButtonLocation As Integer
     Dim mSlipOffset As Integer = 0
     Dim mButtonPercentageWidth As Double = 0.8
-    Private mReferenzValue As Integer = 1000
+    Private mReferenceValue As Integer = 1000
     Dim mDoubleUpdate As Boolean = False
     Dim mRangeSet As Boolean = False
 
     'Event
 
-    Event ValueChanged(ByVal value As Integer, ByVal value2 As Integer)
+    Event ValueChanged(ByVal value As Integer, ByVal handleY As Integer)
 
     Sub New()
         InitializeComponent()
@@ -53,7 +53,7 @@ Public Class sceye_VerticalScroller
     End Sub
 
 
-    Private Sub sceye_VerticalSlider_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub sceye_VerticalScroller_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         UpdateButtonWidth()
         mSlipOffset = 0
         ' A range passed to SetRange before the control loaded is kept.
@@ -62,10 +62,8 @@ Public Class sceye_VerticalScroller
             mMaxValue = 100
         End If
 
-        Dim sWidth As Integer = Button1.Height / 2
         Dim g As Graphics = CreateGraphics()
         Dim DpiFactorX As Double = g.DpiX / 96.0F
-        Dim DpiFactorY As Double = g.DpiY / 96.0F
         g.Dispose()
         ' Only above 96 DPI. At 120 DPI the factor is 1.25, so the track X of 10 becomes 4 and its
         ' width 29 becomes 36.
@@ -96,7 +94,6 @@ Public Class sceye_VerticalScroller
         ' was.
         Try
 
-            Dim minLocation As Integer = Me.mMinButtonLocation
             Dim maxLocation As Integer = Me.mMaxButtonLocation
 
             Dim Value As Integer = pos
@@ -116,10 +113,10 @@ Public Class sceye_VerticalScroller
 
 
             ' Value 50 of 100 becomes 500 of 1000, which puts the handle halfway down the track.
-            Value *= mReferenzValue
+            Value *= mReferenceValue
             Value /= mMaxValue
 
-            Dim sliderPos As Double = maxLocation * ((CDbl(mReferenzValue - Value)) / CDbl(mReferenzValue))
+            Dim sliderPos As Double = maxLocation * ((CDbl(mReferenceValue - Value)) / CDbl(mReferenceValue))
             Me.Button1.Location = New Point(Button1.Location.X, sliderPos)
         Catch ex As Exception
 
@@ -135,11 +132,11 @@ Public Class sceye_VerticalScroller
     ''' The reverse mapping: the Y position as a share of the track, subtracted from the maximum. Y
     ''' 188 of 376 with maximum 100 gives 50.
     ''' </summary>
-    Sub SetValueFromSliderPos(ByVal posX As Integer)
+    Sub SetValueFromSliderPos(ByVal posY As Integer)
         Dim minLocation As Integer = Me.mMinButtonLocation
         Dim maxLocation As Integer = Me.mMaxButtonLocation
 
-        Dim sliderPos As Double = posX * Me.mMaxValue
+        Dim sliderPos As Double = posY * Me.mMaxValue
 
         sliderPos /= (maxLocation - minLocation)
 
@@ -178,7 +175,7 @@ Public Class sceye_VerticalScroller
         mMouseDown = False
     End Sub
 
-    Private Sub sceye_VerticalSlider_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub sceye_VerticalScroller_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' Set the limits first, so the handle is placed from its current value at the new size.
         mMaxButtonLocation = PictureBox1.Height '100% 
         mMinButtonLocation = 0
@@ -187,7 +184,6 @@ Public Class sceye_VerticalScroller
 
         Dim g As Graphics = CreateGraphics()
         Dim DpiFactorX As Double = g.DpiX / 96.0F
-        Dim DpiFactorY As Double = g.DpiY / 96.0F
         g.Dispose()
         If (DpiFactorX > 1) Then
             ' At high DPI the track is made 95% of the control's height, and the limits and the

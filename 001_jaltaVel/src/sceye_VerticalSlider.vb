@@ -16,13 +16,13 @@ Public Class sceye_VerticalSlider
     Dim mMaxButtonLocation As Integer
     Dim mSlipOffset As Integer = 0
     Private mButtonPercentageWidth As Double = 0.8
-    Private mReferenzValue As Integer = 1000
+    Private mReferenceValue As Integer = 1000
     Private mDoubleUpdate As Boolean = False
     Private mRangeSet As Boolean = False
 
     'Event
 
-    Event ValueChanged(ByVal value As Integer, ByVal value2 As Integer)
+    Event ValueChanged(ByVal value As Integer, ByVal handleY As Integer)
 
     Sub New()
         InitializeComponent()
@@ -63,10 +63,8 @@ Public Class sceye_VerticalSlider
             mMaxValue = 100
         End If
 
-        Dim sWidth As Integer = Button1.Height / 2
         Dim g As Graphics = CreateGraphics()
         Dim DpiFactorX As Double = g.DpiX / 96.0F
-        Dim DpiFactorY As Double = g.DpiY / 96.0F
         g.Dispose()
         ' Only above 96 DPI the track is moved left and widened by the DPI factor. At 144 DPI the
         ' factor is 1.5, so X 10 becomes about 3 and width 29 becomes 44.
@@ -93,7 +91,6 @@ Public Class sceye_VerticalSlider
 
     Sub SetSliderPosFromValue(ByVal pos As Integer)
 
-        Dim minLocation As Integer = Me.mMinButtonLocation
         Dim maxLocation As Integer = Me.mMaxButtonLocation
 
         Dim Value As Integer = pos
@@ -115,9 +112,9 @@ Public Class sceye_VerticalSlider
 
         ' Scaled by 1000 to keep three digits through whole-number steps. Value 37 of 100 gives
         ' 370, so the handle sits at 0.63 of the track height, 237 of 376.
-        Value *= mReferenzValue
+        Value *= mReferenceValue
         Value /= mMaxValue
-        Dim sliderPos As Double = maxLocation * ((CDbl(mReferenzValue - Value)) / CDbl(mReferenzValue))
+        Dim sliderPos As Double = maxLocation * ((CDbl(mReferenceValue - Value)) / CDbl(mReferenceValue))
         Me.Button1.Location = New Point(Button1.Location.X, sliderPos)
     End Sub
 
@@ -126,14 +123,14 @@ Public Class sceye_VerticalSlider
     End Function
 
     ''' <summary>
-    ''' posX is a Y position in pixels. With track height 376 and maximum 100, Y 94 gives 25, so the
+    ''' posY is a Y position in pixels. With track height 376 and maximum 100, Y 94 gives 25, so the
     ''' value is 75.
     ''' </summary>
-    Sub SetValueFromSliderPos(ByVal posX As Integer)
+    Sub SetValueFromSliderPos(ByVal posY As Integer)
         Dim minLocation As Integer = Me.mMinButtonLocation
         Dim maxLocation As Integer = Me.mMaxButtonLocation
 
-        Dim sliderPos As Double = posX * Me.mMaxValue
+        Dim sliderPos As Double = posY * Me.mMaxValue
 
         sliderPos /= (maxLocation - minLocation)
 
@@ -181,7 +178,6 @@ Public Class sceye_VerticalSlider
 
         Dim g As Graphics = CreateGraphics()
         Dim DpiFactorX As Double = g.DpiX / 96.0F
-        Dim DpiFactorY As Double = g.DpiY / 96.0F
         g.Dispose()
         If (DpiFactorX > 1) Then
             PictureBox1.Height = Me.Height - Me.Height * 0.05
