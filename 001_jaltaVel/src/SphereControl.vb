@@ -252,7 +252,7 @@ Public Class SphereControl
         m3DPanel.SendCommand("Sceye.Autoscan.On")
     End Sub
 
-    Private Sub HandleSwitchToMultiScan() Handles mCmdSplit.SwitchToMutliScan
+    Private Sub HandleSwitchToMultiScan() Handles mCmdSplit.SwitchToMultiScan
         mSceyeSpherePanel.DeactivateBookMode()
         m3DPanel.SendCommand("Sceye.Multiscan.On")
     End Sub
@@ -304,11 +304,11 @@ Public Class SphereControl
         End If
 
         Try
-            Dim l As List(Of String) = New List(Of String)()
+            Dim docGuids As List(Of String) = New List(Of String)()
             m3DPanel.GetDocUidBegin()
-            m3DPanel.FillDocGuidList(l)
+            m3DPanel.FillDocGuidList(docGuids)
             m3DPanel.RestartExportGeneralProgress()
-            m3DPanel.ExportDocs(l)
+            m3DPanel.ExportDocs(docGuids)
         Catch ex As Exception
             mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message)
         End Try
@@ -333,16 +333,14 @@ Public Class SphereControl
 
     End Sub
     ''' <summary>
-    ''' For example, index 3 gives "&lt;d&gt;\print_0003".
+    ''' For example, index 3 gives "&lt;baseDir&gt;\print_0003".
     ''' </summary>
-    Private Function CreatePrintSubDir(ByVal d As String, ByVal index As Integer) As String
-        Dim l As String = d & "\" & "print_" & String.Format("{0:0000}", index)
-        Return l
+    Private Function CreatePrintSubDir(ByVal baseDir As String, ByVal index As Integer) As String
+        Return baseDir & "\" & "print_" & String.Format("{0:0000}", index)
     End Function
 
     Private Function CreatePrintFilename(ByVal index As Integer) As String
-        Dim l As String = "print" & String.Format("{0:0000}", index) & ".pdf"
-        Return l
+        Return "print" & String.Format("{0:0000}", index) & ".pdf"
     End Function
 
     Private Sub HandleDocPrint() Handles mCmdSplit.Print
@@ -359,19 +357,17 @@ Public Class SphereControl
 
         End If
 
-        Dim filesInPathBefore As String()
-        filesInPathBefore = System.IO.Directory.GetDirectories(exportDirectory)
-        Dim subDirExist As Integer = 0
-        If filesInPathBefore IsNot Nothing Then
-            If filesInPathBefore.Length() <> 0 Then
+        Dim existingSubDirs As String()
+        existingSubDirs = System.IO.Directory.GetDirectories(exportDirectory)
+        Dim subDirIndex As Integer = 0
+        If existingSubDirs IsNot Nothing Then
+            If existingSubDirs.Length() <> 0 Then
                 Dim item As String
-                For Each item In filesInPathBefore
+                For Each item In existingSubDirs
                     If item.Contains("print_") Then
-                        Dim subSubElement As String = item.Substring(6)
                         Dim n As Integer = -1
-                        Dim res As Boolean = Int32.TryParse(item, n)
-                        If res = True Then
-                            subDirExist = subDirExist + 1
+                        If Int32.TryParse(item, n) Then
+                            subDirIndex = subDirIndex + 1
                         End If
                     End If
                 Next item
@@ -379,11 +375,11 @@ Public Class SphereControl
         End If
         ' The loop below moves on to the first unused number. For example, with print_0001 and
         ' print_0002 present it ends at print_0003 and writes print0003.pdf.
-        subDirExist = subDirExist + 1
-        Dim printSubDir As String = CreatePrintSubDir(exportDirectory, subDirExist)
+        subDirIndex = subDirIndex + 1
+        Dim printSubDir As String = CreatePrintSubDir(exportDirectory, subDirIndex)
         While System.IO.Directory.Exists(printSubDir)
-            subDirExist = subDirExist + 1
-            printSubDir = CreatePrintSubDir(exportDirectory, subDirExist)
+            subDirIndex = subDirIndex + 1
+            printSubDir = CreatePrintSubDir(exportDirectory, subDirIndex)
         End While
         ' -10 means the base folder could not be created, -20 means creating the subfolder threw,
         ' and -30 means the subfolder is still missing afterwards.
@@ -400,7 +396,7 @@ Public Class SphereControl
         End If
 
         Dim retFilename As String = ""
-        Dim finalFilename As String = printSubDir & "\" & CreatePrintFilename(subDirExist)
+        Dim finalFilename As String = printSubDir & "\" & CreatePrintFilename(subDirIndex)
         If m3DPanel.ExportDocToPrint(finalFilename, retFilename) >= 0 Then
 
             ' This blocks until the export writes the file, or until every export has ended
@@ -424,14 +420,12 @@ Public Class SphereControl
         MsgBox("Mail Error: " & CStr(err), , mMessageBoxTitle)
 
     End Sub
-    Private Function CreateMailSubDir(ByVal d As String, ByVal index As Integer) As String
-        Dim l As String = d & "\" & "mail_" & String.Format("{0:0000}", index)
-        Return l
+    Private Function CreateMailSubDir(ByVal baseDir As String, ByVal index As Integer) As String
+        Return baseDir & "\" & "mail_" & String.Format("{0:0000}", index)
     End Function
 
     Private Function CreateMailFilename(ByVal index As Integer) As String
-        Dim l As String = "mail" & String.Format("{0:0000}", index) & ".pdf"
-        Return l
+        Return "mail" & String.Format("{0:0000}", index) & ".pdf"
     End Function
 
     Private Sub HandleDocEmail() Handles mCmdSplit.Mail
@@ -448,29 +442,27 @@ Public Class SphereControl
 
         End If
 
-        Dim filesInPathBefore As String()
-        filesInPathBefore = System.IO.Directory.GetDirectories(exportDirectory)
-        Dim subDirExist As Integer = 0
-        If filesInPathBefore IsNot Nothing Then
-            If filesInPathBefore.Length() <> 0 Then
+        Dim existingSubDirs As String()
+        existingSubDirs = System.IO.Directory.GetDirectories(exportDirectory)
+        Dim subDirIndex As Integer = 0
+        If existingSubDirs IsNot Nothing Then
+            If existingSubDirs.Length() <> 0 Then
                 Dim item As String
-                For Each item In filesInPathBefore
+                For Each item In existingSubDirs
                     If item.Contains("mail_") Then
-                        Dim subSubElement As String = item.Substring(6)
                         Dim n As Integer = -1
-                        Dim res As Boolean = Int32.TryParse(item, n)
-                        If res = True Then
-                            subDirExist = subDirExist + 1
+                        If Int32.TryParse(item, n) Then
+                            subDirIndex = subDirIndex + 1
                         End If
                     End If
                 Next item
             End If
         End If
-        subDirExist = subDirExist + 1
-        Dim mailSubDir As String = CreateMailSubDir(exportDirectory, subDirExist)
+        subDirIndex = subDirIndex + 1
+        Dim mailSubDir As String = CreateMailSubDir(exportDirectory, subDirIndex)
         While System.IO.Directory.Exists(mailSubDir)
-            subDirExist = subDirExist + 1
-            mailSubDir = CreateMailSubDir(exportDirectory, subDirExist)
+            subDirIndex = subDirIndex + 1
+            mailSubDir = CreateMailSubDir(exportDirectory, subDirIndex)
         End While
         Try
             System.IO.Directory.CreateDirectory(mailSubDir)
@@ -485,7 +477,7 @@ Public Class SphereControl
         End If
 
         Dim retFilename As String = ""
-        Dim finalFilename As String = mailSubDir & "\" & CreateMailFilename(subDirExist)
+        Dim finalFilename As String = mailSubDir & "\" & CreateMailFilename(subDirIndex)
         ' As for print, this waits until the export writes the file or every export has ended.
         If m3DPanel.ExportDocToPrint(finalFilename, retFilename) >= 0 Then
             While System.IO.File.Exists(retFilename) = False AndAlso m3DPanel.isExportFinished() = False
@@ -530,8 +522,8 @@ Public Class SphereControl
     ''' mHotFolderWish records the last choice so HandleHideImportProgress can restart the hot
     ''' folder after an import.
     ''' </summary>
-    Private Sub HandleHotFolder(ByVal demo As Boolean) Handles mSceyeSpherePanel.ToggleHotFolder
-        If demo Then
+    Private Sub HandleHotFolder(ByVal enable As Boolean) Handles mSceyeSpherePanel.ToggleHotFolder
+        If enable Then
             m3DPanel.StartHotFolder()
             mHotFolderWish = 1
         Else
@@ -587,10 +579,10 @@ Public Class SphereControl
         Else
             If tabname = "Twain" Then
                 If mTwainEnabled = True Then
-                    Dim bSceyeAvailabel As Boolean = False
+                    Dim bSceyeAvailable As Boolean = False
                     Dim strSerialnumber As String = ""
-                    m3DPanel.IsSceyePresent(bSceyeAvailabel, strSerialnumber)
-                    If bSceyeAvailabel = True Then
+                    m3DPanel.IsSceyePresent(bSceyeAvailable, strSerialnumber)
+                    If bSceyeAvailable = True Then
                         mSceyeSpherePanel.UpdateTwainDataSourceList(mTwain.GetSourcesList(False))
                     Else
                         mSceyeSpherePanel.UpdateTwainDataSourceList(mTwain.GetSourcesList(True))
@@ -603,15 +595,15 @@ Public Class SphereControl
 
     ''' <summary>
     ''' errorCode is written only when the scan returns a negative value. On success the caller's
-    ''' value is left as it was. When extern is True, no message box is shown.
+    ''' value is left as it was. When external is True, no message box is shown.
     ''' </summary>
-    Private Sub TwainAcquire(ByVal [extern] As Boolean, ByRef errorCode As Integer)
+    Private Sub TwainAcquire(ByVal external As Boolean, ByRef errorCode As Integer)
         If mTwainEnabled = True Then
             If mTwain IsNot Nothing Then
                 Dim err As Integer
                 err = mTwain.Scan_With_GUI(mSceyeSpherePanel.GetSelectedTwainDataSourceIndex)
                 If err < 0 Then
-                    If [extern] = False Then
+                    If external = False Then
                         MsgBox("Twain scanner not ready", , mMessageBoxTitle)
                     End If
                     errorCode = err
@@ -733,7 +725,7 @@ Public Class SphereControl
         End If
     End Sub
 
-    Private Sub HandleZoomSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VerticalSlider1.ValueChanged
+    Private Sub HandleZoomSliderValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_VerticalSlider1.ValueChanged
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name)
         If m3DPanel Is Nothing Then
             Exit Sub
@@ -742,7 +734,7 @@ Public Class SphereControl
         m3DPanel.SetZoomPos(value)
     End Sub
 
-    Private Sub HandleScrollSliderValueChanged(ByVal value As Integer, ByVal value2 As Integer) Handles Sceye_VerticalScroller1.ValueChanged
+    Private Sub HandleScrollSliderValueChanged(ByVal value As Integer, ByVal handleY As Integer) Handles Sceye_VerticalScroller1.ValueChanged
         mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name)
         If m3DPanel Is Nothing Then
             Exit Sub
@@ -928,10 +920,10 @@ Public Class SphereControl
 
         If mTwainEnabled = True Then
 
-            Dim bSceyeAvailabel As Boolean = False
+            Dim bSceyeAvailable As Boolean = False
             Dim strSerialnumber As String = ""
-            m3DPanel.IsSceyePresent(bSceyeAvailabel, strSerialnumber)
-            If bSceyeAvailabel = True Then
+            m3DPanel.IsSceyePresent(bSceyeAvailable, strSerialnumber)
+            If bSceyeAvailable = True Then
                 mSceyeSpherePanel.UpdateTwainDataSourceList(mTwain.GetSourcesList(False))
             Else
                 mSceyeSpherePanel.UpdateTwainDataSourceList(mTwain.GetSourcesList(True))
@@ -946,12 +938,12 @@ Public Class SphereControl
     ''' gives "".
     ''' </summary>
     Private Sub HandleTwainGetSourceList(ByRef strSourceLst As String) Handles mCmdSplit.TwainGetSourceList
-        Dim bSceyeAvailabel As Boolean = False
+        Dim bSceyeAvailable As Boolean = False
         Dim lstSources As List(Of SceyeSphereToolbox_Twain.clsSceyeSphereToolbox_Twain.SourceEntry) = New List(Of SceyeSphereToolbox_Twain.clsSceyeSphereToolbox_Twain.SourceEntry)()
-        bSceyeAvailabel = False
+        bSceyeAvailable = False
         Dim strSerialnumber As String = ""
-        m3DPanel.IsSceyePresent(bSceyeAvailabel, strSerialnumber)
-        If bSceyeAvailabel = True Then
+        m3DPanel.IsSceyePresent(bSceyeAvailable, strSerialnumber)
+        If bSceyeAvailable = True Then
             lstSources = mTwain.GetSourcesList(False)
         Else
             lstSources = mTwain.GetSourcesList(True)

@@ -9,9 +9,9 @@ Public Class clsCommandSplit
     ''' handler reports back, and its value is read as soon as RaiseEvent returns.
     ''' </summary>
     Public Event SwitchToManualscan()
-    Public Event SwitchToAutoscan(ByRef supportet As Boolean)
-    Public Event SwitchToMutliScan()
-    Public Event SwitchToBookmode(ByRef supportet As Boolean)
+    Public Event SwitchToAutoscan(ByRef supported As Boolean)
+    Public Event SwitchToMultiScan()
+    Public Event SwitchToBookmode(ByRef supported As Boolean)
     Public Event Import()
     Public Event Export()
     Public Event Rename()
@@ -48,7 +48,7 @@ Public Class clsCommandSplit
         ' A group word and an action word are both required. Shorter input returns -1 before any
         ' handler runs.
         If cmdArr.Length < 2 Then
-            Return -1
+            Return ErrorCode.NotSupported
         End If
 
 
@@ -88,17 +88,17 @@ Public Class clsCommandSplit
             Case "touch"
                 ' touch and twain need a third word because their handlers read cmdArr(2) before
                 ' checking the length.
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Return HandleTouch(cmdArr, AnswerID, AnswerString)
             Case "twain"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Return HandleTwain(cmdArr, AnswerID, AnswerString)
             Case "hotfolder"
-                If cmdArr.Length < 2 Then Return -3
+                If cmdArr.Length < 2 Then Return ErrorCode.ParamError
                 Return HandleHotfolder(cmdArr, AnswerID, AnswerString)
         End Select
 
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandleTwain(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -141,11 +141,11 @@ Public Class clsCommandSplit
                             RaiseEvent TwainSetSource(cmdArr(3))
                             Return 0
                         Else
-                            Return -3
+                            Return ErrorCode.ParamError
                         End If
                 End Select
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandleHotfolder(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -159,14 +159,14 @@ Public Class clsCommandSplit
                 m3DPanel.StopHotFolder()
                 Return 0
             Case "set"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 ' The same raw third word is both stored as the global setting and sent to the
                 ' viewer as a value change.
                 m3DPanel.SetGlobalSetting("HotFolder|Path", cmdArr(2))
                 m3DPanel.SendValueChangeCommand("SetHotFoldePath", cmdArr(2))
                 Return 0
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     ''' <summary>
@@ -180,7 +180,7 @@ Public Class clsCommandSplit
 
         Select Case cmdArr(1)
             Case "scan"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "now"
 
@@ -188,7 +188,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "laser"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "off"
                         m3DPanel.SendCommand("Sceye.Laser.Off")
@@ -203,7 +203,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "light"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "off"
                         m3DPanel.SendCommand("Sceye.Light.Off")
@@ -216,7 +216,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "colormode"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "colour"
                         m3DPanel.SendCommand("Sceye.ScanColor.Color")
@@ -241,7 +241,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "resolution"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "100dpi"
                         m3DPanel.SendCommand("Sceye.ScanDPI.100")
@@ -262,7 +262,7 @@ Public Class clsCommandSplit
                             Return 0
                         Else
                             AnswerString = "not supported"
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
 
                     Case "getvalue"
@@ -271,36 +271,35 @@ Public Class clsCommandSplit
                 End Select
 
             Case "mode"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "manual"
                         RaiseEvent SwitchToManualscan()
                         Return 0
                     Case "autoscan"
-                        ' supportet starts as False, so the mode counts as unsupported unless a
+                        ' supported starts as False, so the mode counts as unsupported unless a
                         ' handler sets it to True. The same applies when no handler is attached.
-                        Dim supportet As Boolean = False
-                        RaiseEvent SwitchToAutoscan(supportet)
-                        If supportet Then
+                        Dim supported As Boolean = False
+                        RaiseEvent SwitchToAutoscan(supported)
+                        If supported Then
                             AnswerString = "done"
                             Return 0
                         Else
                             AnswerString = "not supported"
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
                     Case "multiscan"
-                        Dim supportet As Boolean = False
-                        RaiseEvent SwitchToMutliScan()
+                        RaiseEvent SwitchToMultiScan()
                         Return 0
                     Case "bookmode"
-                        Dim supportet As Boolean = False
-                        RaiseEvent SwitchToBookmode(supportet)
-                        If supportet Then
+                        Dim supported As Boolean = False
+                        RaiseEvent SwitchToBookmode(supported)
+                        If supported Then
                             AnswerString = "done"
                             Return 0
                         Else
                             AnswerString = "not supported"
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
                     Case "getvalue"
                         ' The scan state is returned as raw text, not mapped to the mode words
@@ -309,7 +308,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "textfilter"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "on"
                         m3DPanel.SendCommand("Sceye.Filter.Text.On")
@@ -330,7 +329,7 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
             Case "autocrop"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "on"
                         m3DPanel.SendCommand("Sceye.Autocrop.On")
@@ -347,19 +346,19 @@ Public Class clsCommandSplit
                         ' Any other string, such as " 1", leaves both Select blocks and the method
                         ' returns -1.
                         Select Case Value
-                            Case CStr(0)
+                            Case "0"
                                 AnswerString = "off"
                                 Return 0
-                            Case CStr(1)
+                            Case "1"
                                 AnswerString = "on"
                                 Return 0
-                            Case CStr(3)
+                            Case "3"
                                 AnswerString = "intellicrop"
                                 Return 0
                         End Select
                 End Select
             Case "rotation"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "left"
                         If m3DPanel.isA3() <> 0 Then
@@ -368,7 +367,7 @@ Public Class clsCommandSplit
                         Else
                             AnswerString = "not supported"
                             AnswerID = -1
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
                         Return 0
                     Case "right"
@@ -378,7 +377,7 @@ Public Class clsCommandSplit
                             Return 0
                         Else
                             AnswerString = "not supported"
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
 
                     Case "landscape"
@@ -387,7 +386,7 @@ Public Class clsCommandSplit
                             AnswerString = "done"
                         Else
                             AnswerString = "not supported"
-                            Return -1
+                            Return ErrorCode.NotSupported
                         End If
 
                         Return 0
@@ -396,22 +395,22 @@ Public Class clsCommandSplit
                         ' left empty.
                         Dim Value As String = m3DPanel.GetState("Sceye.Rotation.State")
                         Select Case Value
-                            Case CStr(1)
+                            Case "1"
                                 AnswerString = "landscape"
-                            Case CStr(2)
+                            Case "2"
                                 AnswerString = "left"
-                            Case CStr(3)
+                            Case "3"
                                 AnswerString = "right"
                         End Select
                         Return 0
                 End Select
             Case "brightness"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "auto"
                         ' Only "on" and "off" are recognised as the fourth word. Anything else
                         ' leaves this Select and ends in -1.
-                        If cmdArr.Length < 4 Then Return -3
+                        If cmdArr.Length < 4 Then Return ErrorCode.ParamError
                         Select Case cmdArr(3)
                             Case "on"
                                 m3DPanel.SendCommand("Sceye.AutoBrightness.On")
@@ -427,23 +426,23 @@ Public Class clsCommandSplit
                         ' If the brightness state is not an integer, -5 is returned and AnswerID
                         ' keeps the 0 set on entry.
                         If Not Integer.TryParse(Value, iVal) Then
-                            Return -5
+                            Return ErrorCode.InternalError
                         End If
                         AnswerID = iVal
                         Return 0
                     Case "setvalue"
-                        If cmdArr.Length < 4 Then Return -3
+                        If cmdArr.Length < 4 Then Return ErrorCode.ParamError
                         Dim Value As Integer = -1
 
                         If Not Integer.TryParse(cmdArr(3), Value) Then
-                            Return -3
+                            Return ErrorCode.ParamError
                         End If
 
                         ' Brightness accepts 0 to 27 inclusive. Because CStr reformats the parsed
                         ' number, "007" is sent as "7", while "28" or "-1" returns -3 without
                         ' sending anything.
                         If Value < 0 Or Value > 27 Then
-                            Return -3
+                            Return ErrorCode.ParamError
                         End If
 
                         m3DPanel.SendValueChangeCommand("Sceye.Brightness", CStr(Value))
@@ -452,12 +451,12 @@ Public Class clsCommandSplit
                 End Select
 
             Case "contrast"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "auto"
                         ' Only "on" and "off" are recognised as the fourth word. Anything else
                         ' ends in -1.
-                        If cmdArr.Length < 4 Then Return -3
+                        If cmdArr.Length < 4 Then Return ErrorCode.ParamError
                         Select Case cmdArr(3)
                             Case "on"
                                 m3DPanel.SendValueChangeCommand("Sceye.Contrast", "20")
@@ -473,17 +472,17 @@ Public Class clsCommandSplit
                         AnswerID = m3DPanel.GetIntState("Sceye.Contrast.State")
                         Return 0
                     Case "setvalue"
-                        If cmdArr.Length < 4 Then Return -3
+                        If cmdArr.Length < 4 Then Return ErrorCode.ParamError
                         Dim Value As Integer = -1
 
                         If Not Integer.TryParse(cmdArr(3), Value) Then
-                            Return -3
+                            Return ErrorCode.ParamError
                         End If
 
                         ' Contrast accepts 0 to 100 inclusive. For example "100" is sent as "100"
                         ' and "101" returns -3.
                         If Value < 0 Or Value > 100 Then
-                            Return -3
+                            Return ErrorCode.ParamError
                         End If
 
                         m3DPanel.SendValueChangeCommand("Sceye.Contrast", CStr(Value))
@@ -509,7 +508,7 @@ Public Class clsCommandSplit
                 ' non-negative value, including 0, reports A4.
                 Dim type As Integer = m3DPanel.isA3()
                 If type < 0 Then
-                    Return -1
+                    Return ErrorCode.NotSupported
                 Else
                     If (type = 1) Then
                         AnswerString = "A3"
@@ -535,7 +534,7 @@ Public Class clsCommandSplit
                 Return 0
 
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
     Private Function HandleEdit(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
         AnswerID = 0
@@ -555,7 +554,7 @@ Public Class clsCommandSplit
                 Return 0
             Case "trash"
                 ' Only "clear" is recognised as the third word. Other words fall through to -1.
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "clear"
                         m3DPanel.AddCommand("ClearTrash")
@@ -563,14 +562,14 @@ Public Class clsCommandSplit
                 End Select
             Case "clipboard"
                 ' Only "clear" is recognised as the third word, as with trash.
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "clear"
                         m3DPanel.AddCommand("ClearClip")
                         Return 0
                 End Select
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandleBasic(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -578,7 +577,7 @@ Public Class clsCommandSplit
         AnswerString = ""
         Select Case cmdArr(1)
             Case "load"
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "default"
                         m3DPanel.AddCommand("InitLoading")
@@ -586,7 +585,7 @@ Public Class clsCommandSplit
                 End Select
             Case "nav"
                 If cmdArr.Length < 3 Then
-                    Return -1
+                    Return ErrorCode.NotSupported
                 End If
                 Select Case cmdArr(2)
                     Case "left"
@@ -608,7 +607,7 @@ Public Class clsCommandSplit
                 ' A side and "show" or "hide" are required. Any other fourth word falls through to
                 ' -1.
                 If cmdArr.Length < 4 Then
-                    Return -1
+                    Return ErrorCode.NotSupported
                 End If
                 Select Case cmdArr(2)
                     Case "left"
@@ -631,7 +630,7 @@ Public Class clsCommandSplit
 
             Case "exportprogress"
                 ' Only "show" is recognised. Any other third word falls through to -1.
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "show"
                         ' This raises ShowSettings with "ExportDialog". "settings exportprogress
@@ -641,7 +640,7 @@ Public Class clsCommandSplit
                 End Select
 
             Case "settings"
-                If cmdArr.Length < 4 Then Return -3
+                If cmdArr.Length < 4 Then Return ErrorCode.ParamError
                 ' Only "show" is accepted as the fourth word. "general" and "exportprogress" both
                 ' raise ShowSettings with an empty tab name.
                 If cmdArr(3) = "show" Then
@@ -660,12 +659,12 @@ Public Class clsCommandSplit
                             Return 0
                     End Select
                 Else
-                    Return -1
+                    Return ErrorCode.NotSupported
                 End If
 
             Case "archive"
                 ' Only "cleanup" is recognised. Any other third word falls through to -1.
-                If cmdArr.Length < 3 Then Return -3
+                If cmdArr.Length < 3 Then Return ErrorCode.ParamError
                 Select Case cmdArr(2)
                     Case "cleanup"
                         m3DPanel.CleanUpArchive()
@@ -674,7 +673,7 @@ Public Class clsCommandSplit
 
         End Select
 
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandleDoc(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -711,7 +710,7 @@ Public Class clsCommandSplit
                 RaiseEvent Import()
                 Return 0
             Case "export"
-                RaiseEvent [Export]()
+                RaiseEvent Export()
                 Return 0
             Case "rename"
                 RaiseEvent Rename()
@@ -723,7 +722,7 @@ Public Class clsCommandSplit
                 RaiseEvent Print()
                 Return 0
             Case "setscrollpos"
-                'not supportet yet
+                'not supported yet
                 Return 0
             Case "split"
                 ' split and merge are sent to the viewer as the key commands "Enter" and
@@ -734,7 +733,7 @@ Public Class clsCommandSplit
                 m3DPanel.AddCommand("Backspace")
                 Return 0
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandlePage(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -750,7 +749,7 @@ Public Class clsCommandSplit
             Case "rotate"
                 ' A direction is required. Words other than left and right fall through to -1.
                 If cmdArr.Length < 3 Then
-                    Return -1
+                    Return ErrorCode.NotSupported
                 End If
                 Select Case cmdArr(2)
                     Case "left"
@@ -764,7 +763,7 @@ Public Class clsCommandSplit
                 ' start, end and the four directions are the only accepted third words. Any other
                 ' word returns -1.
                 If cmdArr.Length < 3 Then
-                    Return -1
+                    Return ErrorCode.NotSupported
                 End If
                 Select Case cmdArr(2)
                     Case "start"
@@ -795,7 +794,7 @@ Public Class clsCommandSplit
                 Return 0
 
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 
     Private Function HandleTouch(ByVal cmdArr As String(), ByRef AnswerID As Integer, ByRef AnswerString As String) As Integer
@@ -820,6 +819,6 @@ Public Class clsCommandSplit
                         Return 0
                 End Select
         End Select
-        Return -1
+        Return ErrorCode.NotSupported
     End Function
 End Class
