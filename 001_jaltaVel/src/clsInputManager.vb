@@ -147,10 +147,10 @@ Public Class clsInputManager
             If (mTouchEnabled = True) Then
 
                 Dim touchPoint As System.Drawing.Point
-                Dim pointerid As Int32 = Win32.GET_POINTER_ID(m.WParam)
-                Dim poinfo As New Win32.POINTER_INFO
-                Win32.GetPointerInfo(pointerid, poinfo)
-                touchPoint = poinfo.PtPixelLocation.ToPoint
+                Dim pointerId As Int32 = Win32.GET_POINTER_ID(m.WParam)
+                Dim pointerInfo As New Win32.POINTER_INFO
+                Win32.GetPointerInfo(pointerId, pointerInfo)
+                touchPoint = pointerInfo.PtPixelLocation.ToPoint
 
                 ' Message 582 is handled as a contact going down.
                 If m.Msg = 582 Then
@@ -254,7 +254,7 @@ Public Class clsInputManager
         ''' delta and the low word is the key state. Example: one notch away from the user with no
         ''' keys held gives 120 shifted left 16, which is 7864320.
         ''' </summary>
-        Private Function HandleMouseWheel(ByRef delta As Integer) As Boolean
+        Private Function HandleMouseWheel(ByRef wParam As Integer) As Boolean
 
             mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " 1")
 
@@ -267,7 +267,7 @@ Public Class clsInputManager
                 Return True
             End If
 
-            mLandatorSphere.MouseWheel(delta)
+            mLandatorSphere.MouseWheel(wParam)
 
             mLog.WriteLog(System.Reflection.MethodBase.GetCurrentMethod().Name & " 2")
 

@@ -20,8 +20,8 @@ Public Class sceyeSphere_3D_Panel
     Private mInternal3DTouchEnabled As Boolean
     Private mExternal3DTouchEnabled As Boolean
     Private WithEvents mInitPreviewTimer As Timer
-    Private mHandCoursor As Cursor
-    Private mHandPanCoursor As Cursor
+    Private mHandCursor As Cursor
+    Private mHandPanCursor As Cursor
     Private WithEvents mSceyePreview As sceyePreview
 
     Private Sub HandleDemo() Handles mBackGroundWorker.DoWork
@@ -71,8 +71,8 @@ Public Class sceyeSphere_3D_Panel
         ' This call is required by the designer.
         InitializeComponent()
 
-        mHandCoursor = Nothing
-        mHandPanCoursor = Nothing
+        mHandCursor = Nothing
+        mHandPanCursor = Nothing
 
         LoadCursors()
 
@@ -324,11 +324,11 @@ Public Class sceyeSphere_3D_Panel
     End Sub
 
     Public Sub IsSceyePresent(ByRef bSceyeAvailable As Boolean, ByRef strSerialNumber As String)
-        Dim bSceye As Boolean = False
+        Dim bNotInstalled As Boolean = False
         Dim bOldSoftware As Boolean = False
 
 
-        If mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+        If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
 
             strSerialNumber = mSceyePreview.GetState("Sceye.Snr")
 
@@ -348,11 +348,11 @@ Public Class sceyeSphere_3D_Panel
     End Sub
 
     Public Sub GetLastConnectedSerialNumberString(ByRef strLastConnectedSerialNumberString As String)
-        Dim bSceye As Boolean = False
+        Dim bNotInstalled As Boolean = False
         Dim bOldSoftware As Boolean = False
 
 
-        If mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+        If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
             strLastConnectedSerialNumberString = mSceyePreview.GetLastConnectedCam(True)
         End If
 
@@ -363,10 +363,10 @@ Public Class sceyeSphere_3D_Panel
 
         Me.mSceyePreview = New sceyePreview
 
-        Dim bSceye As Boolean = False
+        Dim bNotInstalled As Boolean = False
         Dim bOldSoftware As Boolean = False
 
-        If mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+        If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
             ' The preview is added to the panel only when a camera is present; otherwise the
             ' object exists but is never shown. The y of 10 set here is the shown position that
             ' the slide handler tests for with Y > 0.
@@ -401,10 +401,10 @@ Public Class sceyeSphere_3D_Panel
             Return
         End If
 
-        Dim bSceye As Boolean = False
+        Dim bNotInstalled As Boolean = False
         Dim bOldSoftware As Boolean = False
 
-        If Not mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+        If Not mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
             Return
         End If
 
@@ -428,12 +428,12 @@ Public Class sceyeSphere_3D_Panel
         Dim myStream As New System.IO.MemoryStream(My.Resources.Resource1.openhand)
         Dim myStreamPan As New System.IO.MemoryStream(My.Resources.Resource1.closedhand)
 
-        mHandCoursor = New Cursor(myStream)
-        mHandPanCoursor = New Cursor(myStreamPan)
+        mHandCursor = New Cursor(myStream)
+        mHandPanCursor = New Cursor(myStreamPan)
 
     End Sub
 
-    Private Sub HandlePreviewSpehereCmd(ByVal cmd As String) Handles mSceyePreview._SendSphereCmd
+    Private Sub HandlePreviewSphereCmd(ByVal cmd As String) Handles mSceyePreview._SendSphereCmd
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
         If mSceyeSphere Is Nothing Then
@@ -460,7 +460,7 @@ Public Class sceyeSphere_3D_Panel
     ''' over 389 steps and the sphere gets size mode 0. Otherwise it moves down to 10 from -180 for
     ''' A3 (191 steps) or from -245 for other sizes (256 steps), and the sphere gets mode 2 or 1.
     ''' </summary>
-    Private Sub mSceyePreview__Cam_DoubleClick(ByVal isA3 As Boolean) Handles mSceyePreview._Cam_MinMax
+    Private Sub mSceyePreview__Cam_MinMax(ByVal isA3 As Boolean) Handles mSceyePreview._Cam_MinMax
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
         If mSceyePreview Is Nothing Then
@@ -470,10 +470,10 @@ Public Class sceyeSphere_3D_Panel
             Return
         End If
 
-        Dim bSceye As Boolean = False
+        Dim bNotInstalled As Boolean = False
         Dim bOldSoftware As Boolean = False
 
-        If Not mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+        If Not mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
             Return
         End If
 
@@ -577,8 +577,6 @@ Public Class sceyeSphere_3D_Panel
 
         'Get UID collection
 
-        Dim retVal As Integer = 0
-        Dim i As Integer = 0
         Dim strDocUid As String = ""
         While mSceyeSphere.GetNextSelectedDocUid(strDocUid) = 0
             list.Add(strDocUid)
@@ -636,19 +634,18 @@ Public Class sceyeSphere_3D_Panel
         exportPageIndex = -1
         exportPageCount = -1
         exportProgressPercent = -1
-        Dim nextIndex As Integer
+        Dim exportResult As Integer
         Dim retVal As Integer
         Dim i As Integer = 0
-        Dim startIndex As Integer = 0
-        Dim lastEndIndex As Integer = 0
+        Dim jobIndex As Integer = 0
 
-        Dim bIndex As Boolean = False
+        Dim bJobFound As Boolean = False
 
-        ' This scans the export job slots and records in startIndex the slot whose document uid
+        ' This scans the export job slots and records in jobIndex the slot whose document uid
         ' matches the marked document. Within one pass the query runs once for slot i and once for
         ' slot i + 1, and the scan stops when either call fails. The matched slot is then queried
         ' again, so the checks below read its values.
-        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename) = 0)
+        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, exportResult, strOutputFilename) = 0)
 
             Console.WriteLine("docUid: " & docGuid)
             Console.WriteLine("exportCurrentPageIndex: " & exportPageIndex & " exportPageCount: " & exportPageCount)
@@ -656,16 +653,14 @@ Public Class sceyeSphere_3D_Panel
 
             If Not strDocUid Is Nothing Then
                 If strDocUid = docGuid Then
-                    startIndex = i
-                    bIndex = True
+                    jobIndex = i
+                    bJobFound = True
                 End If
             End If
 
 
-            lastEndIndex = nextIndex
-
             i = i + 1
-            retVal = mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
+            retVal = mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, exportResult, strOutputFilename)
 
             If retVal < 0 Then
                 Exit While
@@ -674,11 +669,9 @@ Public Class sceyeSphere_3D_Panel
 
         End While
 
-        Dim x As Integer = 0
-
-        If bIndex Then
-            mSceyeSphere.GetExportProgress(startIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
-            If Not nextIndex = 0 Then
+        If bJobFound Then
+            mSceyeSphere.GetExportProgress(jobIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, exportResult, strOutputFilename)
+            If Not exportResult = 0 Then
             Else
                 exportName = strOutputFilename
                 Return 0
@@ -692,7 +685,7 @@ Public Class sceyeSphere_3D_Panel
             ' the caller.
             While Not exportPageIndex >= exportPageCount
 
-                mSceyeSphere.GetExportProgress(startIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename)
+                mSceyeSphere.GetExportProgress(jobIndex, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, exportResult, strOutputFilename)
                 System.Threading.Thread.Sleep(100)
 
             End While
@@ -714,10 +707,10 @@ Public Class sceyeSphere_3D_Panel
         If mInit Then
 
             If Not (mSceyePreview Is Nothing) Then
-                Dim b, o As Boolean
-                b = False
-                o = False
-                If mSceyePreview.IsSceyePresent(b, o) Then
+                Dim bNotInstalled, bOldSoftware As Boolean
+                bNotInstalled = False
+                bOldSoftware = False
+                If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
                     mSceyePreview.HandleCommand(strCmd)
                 End If
 
@@ -846,15 +839,15 @@ Public Class sceyeSphere_3D_Panel
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
         Dim retVal As String = ""
-        Dim bSceye As Boolean
+        Dim bNotInstalled As Boolean
         Dim bOldSoftware As Boolean
         If Not (mSceyeSphere Is Nothing) Then
             If mInit Then
 
                 If Not (mSceyePreview Is Nothing) Then
-                    bSceye = False
+                    bNotInstalled = False
                     bOldSoftware = False
-                    If mSceyePreview.IsSceyePresent(bSceye, bOldSoftware) Then
+                    If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
 
                         retVal = mSceyePreview.GetState(strStateName)
                     End If
@@ -874,10 +867,10 @@ Public Class sceyeSphere_3D_Panel
                         Case "Sceye.AutoContrast.State"
                             retVal = mSceyeSphere.GetIntSetting("Sceye|AutoContrast").ToString
                         Case "sceye.software.state"
-                            bSceye = False
+                            bNotInstalled = False
                             bOldSoftware = False
-                            mSceyePreview.IsSceyePresent(bSceye, bOldSoftware)
-                            If bSceye = True Then
+                            mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware)
+                            If bNotInstalled = True Then
                                 retVal = "Sceye software not installed!"
                             End If
                             ' bOldSoftware is checked last, so its message replaces the other one
@@ -1013,9 +1006,9 @@ Public Class sceyeSphere_3D_Panel
             ' set by HandleMouseDown, it is kept, so a tick in the middle of a drag does not
             ' switch the cursor back.
             If mSceyeSphere.canPageScrolled Then
-                If Not (Me.Cursor = mHandCoursor) Then
-                    If Not (Me.Cursor = mHandPanCoursor) Then
-                        Me.Cursor = mHandCoursor
+                If Not (Me.Cursor = mHandCursor) Then
+                    If Not (Me.Cursor = mHandPanCursor) Then
+                        Me.Cursor = mHandCursor
                     End If
 
                 End If
@@ -1029,10 +1022,6 @@ Public Class sceyeSphere_3D_Panel
             End If
 
 
-            Dim iPrevPageindex As Integer = -1
-            Dim pageCount As Integer = -1
-
-
             ' The header events are raised only when the engine marks page or document info as
             ' dirty. Zoom, view mode and scroll are raised on every tick whether or not they
             ' changed.
@@ -1044,8 +1033,7 @@ Public Class sceyeSphere_3D_Panel
                 RaiseEvent UpdateHeadFilename(mSceyeSphere.GetStringInfo("CurrentDocFilename"))
             End If
 
-            Dim zPos As Integer = mSceyeSphere.GetIntInfo("ZoomPercentagePos")
-            RaiseEvent ZoomSliderPosChanged(zPos)
+            RaiseEvent ZoomSliderPosChanged(mSceyeSphere.GetIntInfo("ZoomPercentagePos"))
 
             RaiseEvent ViewModeChanged(mSceyeSphere.GetIntInfo("ViewMode"))
 
@@ -1144,9 +1132,9 @@ Public Class sceyeSphere_3D_Panel
 
     Private Sub HandleMouseDown() Handles mInputMgr.MouseDown
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name)
-        If Me.Cursor = mHandCoursor Then
+        If Me.Cursor = mHandCursor Then
 
-            Me.Cursor = mHandPanCoursor
+            Me.Cursor = mHandPanCursor
 
         End If
 
@@ -1155,8 +1143,8 @@ Public Class sceyeSphere_3D_Panel
     Private Sub HandleMouseUp() Handles mInputMgr.MouseUp
 
         mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name)
-        If Me.Cursor = mHandPanCoursor Then
-            Me.Cursor = mHandCoursor
+        If Me.Cursor = mHandPanCursor Then
+            Me.Cursor = mHandCursor
         End If
     End Sub
 
@@ -1461,10 +1449,10 @@ Public Class sceyeSphere_3D_Panel
             ' The preview is shut down only when a camera is present. The 500 ms wait happens
             ' before the engine is disposed.
             If Not (mSceyePreview Is Nothing) Then
-                Dim b, o As Boolean
-                b = False
-                o = False
-                If mSceyePreview.IsSceyePresent(b, o) Then
+                Dim bNotInstalled, bOldSoftware As Boolean
+                bNotInstalled = False
+                bOldSoftware = False
+                If mSceyePreview.IsSceyePresent(bNotInstalled, bOldSoftware) Then
                     mLog.WriteLog(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Delete SceyePreview")
                     mSceyePreview.DeInit()
                     mSceyePreview = Nothing
@@ -1551,7 +1539,7 @@ Public Class sceyeSphere_3D_Panel
     End Function
 
     Public Function isExportFinished() As Boolean
-        Dim nextIndex, exportPageIndex As Integer
+        Dim exportResult, exportPageIndex As Integer
         Dim exportPageCount As Integer
         Dim strDocUid As String = ""
         Dim strOutputFilename As String = ""
@@ -1560,20 +1548,18 @@ Public Class sceyeSphere_3D_Panel
         exportPageIndex = 0
         exportPageCount = 0
         exportProgressPercent = 0
-        nextIndex = 0
+        exportResult = 0
         Dim i As Integer = 0
-        Dim startIndex As Integer = 0
-        Dim lastEndIndex As Integer = 0
 
         Dim sumExportJobs As Integer = 0
         Dim sumFinishedExportJobs As Integer = 0
 
-        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, nextIndex, strOutputFilename) >= 0)
+        While (mSceyeSphere.GetExportProgress(i, strDocUid, exportPageIndex, exportPageCount, exportProgressPercent, exportResult, strOutputFilename) >= 0)
 
             i = i + 1
             sumExportJobs = sumExportJobs + 1
             ' Result 0 is a finished export and 2 a failed one; both have ended.
-            If nextIndex = 0 Or nextIndex = 2 Then
+            If exportResult = 0 Or exportResult = 2 Then
                 sumFinishedExportJobs = sumFinishedExportJobs + 1
             End If
 
