@@ -176,8 +176,7 @@ Public Class clsLateBindingSceye
     End Function
     Public Function ReleaseLateBinding() As Integer
 
-        Dim iRet As Integer = -1
-        Return iRet
+        Return -1
 
     End Function
     Public Function InitLateBinding(ByRef aContainerControl As Control) As Integer
@@ -562,11 +561,7 @@ Public Class clsLateBindingSceye
     ''' backslash gives LastIndexOf -1, and Substring then throws ArgumentOutOfRangeException.
     ''' </summary>
     Private Function GetFolderFromFullFilename(ByVal strFilePath As String) As String
-        Dim result As String = ""
-
-        Dim liLastIndex As Integer = strFilePath.LastIndexOf("\")
-        result = strFilePath.Substring(0, liLastIndex)
-
-        Return result
+        Dim iLastIndex As Integer = strFilePath.LastIndexOf("\")
+        Return strFilePath.Substring(0, iLastIndex)
     End Function
 End Class

@@ -502,8 +502,7 @@ Public Class sceyePreview
         RaiseEvent SceyeConnectionStateChanged(newState, GetIsA3() <> 0)
         If Not mInit Then Return
         ' GetIsA3 returns an Integer, and any nonzero value converts to True.
-        Dim bIsA3 As Boolean = GetIsA3()
-        mIsA3 = bIsA3
+        mIsA3 = GetIsA3()
         ' State 0 collapses the control. Other states that are not 3 keep the current size.
         If (newState = 0) Then
             Me.Size = New Size(0, 0)
@@ -949,34 +948,30 @@ Public Class sceyePreview
                 MsgBox("Sceye not connected!", vbOKOnly, mMessageBoxTitle)
                 Return
             End If
-            Dim st As Integer
-            st = m_LateBindingSceye.GetAutoDetection
+            m_LateBindingSceye.GetAutoDetection()
 
 
-            Dim s As Integer = m_LateBindingSceye.GetArmStatus()
-            If (s <> 0) Then
+            If (m_LateBindingSceye.GetArmStatus() <> 0) Then
                 MsgBox("Sceye arm closed! Please open first", vbOKOnly, mMessageBoxTitle)
                 Return
             End If
 
-            Dim bIsGreenButton As Boolean = GetMultiDetection()
+            Dim bMultiDetectionOn As Boolean = GetMultiDetection()
             Dim bBookModeOn As Boolean = GetBookModeOn()
 
             ' The prescan fly-in only happens when neither multi detection nor book mode is
             ' active, and only when GetPrescanImage returns zero or more.
-            If Not (bIsGreenButton) And Not (bBookModeOn) Then
+            If Not (bMultiDetectionOn) And Not (bBookModeOn) Then
 
-                Dim akt As Integer
-                Dim max As Integer
+                Dim iWidth As Integer
+                Dim iHeight As Integer
 
-                akt = 0
-                max = 0
+                iWidth = 0
+                iHeight = 0
                 Try
-                    Dim res As Integer = 0
-                    res = m_LateBindingSceye.GetPrescanImage(0, akt, max)
-                    If (res >= 0) Then
+                    If (m_LateBindingSceye.GetPrescanImage(0, iWidth, iHeight) >= 0) Then
                         RaiseEvent _SendSphereCmd("AddSpaceForNewScan")
-                        RaiseEvent _FlyIn(akt, max)
+                        RaiseEvent _FlyIn(iWidth, iHeight)
                     End If
                 Catch ex As Exception
 
@@ -985,15 +980,15 @@ Public Class sceyePreview
             End If
 
 
-            Dim dateinameGespeichertesBild As String
-            dateinameGespeichertesBild = "C:\\test.tif"
+            Dim strImageFilename As String
+            strImageFilename = "C:\\test.tif"
             ' Re-applies the filter setting chosen by the last Filter command, or the default 10,
             ' right before capture.
             m_LateBindingSceye.SetSaveAddParam(mSaveAddParam)
             ' True only while GetLastFrameExt runs on this thread. GetState reports True only to
             ' code that runs during that call, such as a handler of an event raised from it.
             mScanInProgress = True
-            m_LateBindingSceye.GetLastFrameExt(dateinameGespeichertesBild, 1)
+            m_LateBindingSceye.GetLastFrameExt(strImageFilename, 1)
             mScanInProgress = False
 
 
@@ -1027,7 +1022,7 @@ Public Class sceyePreview
     Private mAutoscanEnabled As Boolean
     Public Function GetLastConnectedCam(Optional bCompleteSerialNumberString As Boolean = False) As String
         Dim res As String = ""
-        Dim idx As Integer
+        Dim iFirmware As Integer
         If Not bCompleteSerialNumberString Then
             res = m_LateBindingSceye.GetLastConnectedSerialNumber()
         Else
@@ -1038,12 +1033,12 @@ Public Class sceyePreview
         ' fallback query.
         If (res.Trim.Length = 0 Or res = "0") Then
             If Not bCompleteSerialNumberString Then
-                Dim prodidx As Integer = 0
-                idx = 0
-                Dim Snr As Integer = 0
-                m_LateBindingSceye.GetCameraDetails(prodidx, idx, Snr)
+                Dim iProductId As Integer = 0
+                iFirmware = 0
+                Dim iSerialNumber As Integer = 0
+                m_LateBindingSceye.GetCameraDetails(iProductId, iFirmware, iSerialNumber)
                 ' The numeric serial number is converted to its decimal string.
-                res = Snr
+                res = iSerialNumber
             Else
 
                 Try
