@@ -175,29 +175,19 @@ Partial Public Class frmExportProgress
             m_tmrRefresh.Enabled = True
         End If
 
-        Dim bIsComplete As Boolean
-
         Dim strDocID As String = ""
         Dim iPageIndex As Integer = 0
         Dim iPageCount As Integer = 0
         Dim iPageExportProgress As Integer = 0
         Dim iPageExportResult As Integer = 0
-        Dim iPageExportFilename As Integer = 0
 
 
         Dim index As Integer = 0
         Dim iReturnValue As Integer = 0
 
-        Dim iPagecounter As Integer = 0
-        Dim iMaxPagecounter As Integer = 0
-        Dim iExportPagecounter As Integer = 0
-
         Dim strFinalFilename As String = ""
 
         m_Entries.Clear()
-
-        Dim iSP As Integer = 0
-        Dim iEP As Integer = 0
 
         'get all progress stuff:
         Me.mIgnoreProgressCount = 0
@@ -233,32 +223,24 @@ Partial Public Class frmExportProgress
             Exit Sub
         End If
         Try
-            Dim bIsComplete As Boolean
-
             Dim strDocID As String = ""
             Dim iPageIndex As Integer = 0
             Dim iPageCount As Integer = 0
             Dim iPageExportProgress As Integer = 0
             Dim iPageExportResult As Integer = 0
-            Dim iPageExportFilename As String = ""
+            Dim strFinalFilename As String = ""
 
 
             Dim index As Integer = 0
             Dim iReturnValue As Integer = 0
 
-            Dim iPagecounter As Integer = 0
             Dim iMaxPagecounter As Integer = 0
             Dim iExportPagecounter As Integer = 0
 
-            Dim strFinalFilename As String = ""
-
             m_Entries.Clear()
 
-            Dim iSP As Integer = 0
-            Dim iEP As Integer = 0
-
             'get all progress stuff:
-            iReturnValue = mSceyeSphere.GetExportProgress(index, strDocID, iPageIndex, iPageCount, iPageExportProgress, iPageExportResult, iPageExportFilename)
+            iReturnValue = mSceyeSphere.GetExportProgress(index, strDocID, iPageIndex, iPageCount, iPageExportProgress, iPageExportResult, strFinalFilename)
             While iReturnValue >= 0
 
                 index = index + 1
@@ -272,7 +254,7 @@ Partial Public Class frmExportProgress
                     .iCurrentPageIndex = iPageIndex
                     .iPagecount = iPageCount
                     .iExportResult = iPageExportResult
-                    .strFinalFilename = iPageExportFilename
+                    .strFinalFilename = strFinalFilename
 
 
                     Dim ip As Integer = 0
@@ -280,7 +262,7 @@ Partial Public Class frmExportProgress
                     ' count.
                     For ip = 0 To iPageCount - 1
                         If ip = 0 Then
-                            .text = iPageExportFilename & " (" & iPageCount & " Pages) - Page " & (ip + 1)
+                            .text = strFinalFilename & " (" & iPageCount & " Pages) - Page " & (ip + 1)
                             .bFirstPageOfDocument = True
                         Else
                             .text = "Page " & (ip + 1)
@@ -320,7 +302,7 @@ Partial Public Class frmExportProgress
                     End If
                 End With
 
-                iReturnValue = mSceyeSphere.GetExportProgress(index, strDocID, iPageIndex, iPageCount, iPageExportProgress, iPageExportResult, iPageExportFilename)
+                iReturnValue = mSceyeSphere.GetExportProgress(index, strDocID, iPageIndex, iPageCount, iPageExportProgress, iPageExportResult, strFinalFilename)
             End While
 
             Dim bHide As Boolean = False
@@ -381,9 +363,8 @@ Partial Public Class frmExportProgress
         Protected Overrides Sub Paint(ByVal g As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal cellState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
 
             If Not value Is Nothing Then
-                Dim thisType As Type = value.GetType
                 ' Only RowData values are painted; any other value leaves the cell unpainted.
-                If thisType.Name.Equals("RowData") Then
+                If value.GetType.Name.Equals("RowData") Then
                     Dim newValue As RowData = value
 
                     Dim iPct As Integer = newValue.value
@@ -393,8 +374,8 @@ Partial Public Class frmExportProgress
                     percent = iPct / 100.0
 
                     cellStyle.BackColor = Color.White
-                    Dim myPen As Brush = New SolidBrush(m_DrawColor)
-                    Dim myPenText As Brush = New SolidBrush(cellStyle.ForeColor)
+                    Dim myBrush As Brush = New SolidBrush(m_DrawColor)
+                    Dim myBrushText As Brush = New SolidBrush(cellStyle.ForeColor)
 
                     MyBase.Paint(g, clipBounds, cellBounds, _
                       rowIndex, cellState, value, _
@@ -406,14 +387,11 @@ Partial Public Class frmExportProgress
                     ' selection text colour for the current row.
                     If percent >= 0 Then
                         ' draw dataviz image:
-                        Dim internalWidth As Single = cellBounds.Width - 2
-                        Dim internalHeight As Single = cellBounds.Height - 2
-
                         Dim lg1 As New Drawing2D.LinearGradientBrush(cellBounds, Color.FromArgb(240, newValue.ForeColor2), Color.FromArgb(60, newValue.ForeColor2), Drawing2D.LinearGradientMode.Horizontal)
-                        g.FillRectangle(myPen, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32(percent * (cellBounds.Width - 4)), cellBounds.Height - 4)
+                        g.FillRectangle(myBrush, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32(percent * (cellBounds.Width - 4)), cellBounds.Height - 4)
                         ' A ForeColor2 gradient fading from alpha 240 to 60 is laid over the solid
                         ' bar. Example for a 204 px wide cell at 50 %: both are 100 px wide.
-                        g.FillRectangle(lg1, New Rectangle(cellBounds.X + 2, cellBounds.Y + 2, CType(CType(percent * (cellBounds.Width - 4), Single), Integer), cellBounds.Height - 4))
+                        g.FillRectangle(lg1, New Rectangle(cellBounds.X + 2, cellBounds.Y + 2, CType(percent * (cellBounds.Width - 4), Integer), cellBounds.Height - 4))
                         Dim percClientSF As New StringFormat
                         With percClientSF
                             .Alignment = StringAlignment.Far
@@ -432,19 +410,19 @@ Partial Public Class frmExportProgress
                         ' five spaces under the document line.
                         If newValue.value = 100 Then
                             If (Not newValue.bFirstPageOfDocument) Then
-                                g.DrawString(Space(5) & newValue.text, boldFont, myPenText, cellBounds, drawFormat)
+                                g.DrawString(Space(5) & newValue.text, boldFont, myBrushText, cellBounds, drawFormat)
                             Else
-                                g.DrawString(newValue.text, boldFont, myPenText, cellBounds, drawFormat)
+                                g.DrawString(newValue.text, boldFont, myBrushText, cellBounds, drawFormat)
                             End If
                         Else
                             If (Not newValue.bFirstPageOfDocument) Then
-                                g.DrawString(Space(5) & newValue.text, cellStyle.Font, myPenText, cellBounds, drawFormat)
+                                g.DrawString(Space(5) & newValue.text, cellStyle.Font, myBrushText, cellBounds, drawFormat)
                             Else
-                                g.DrawString(newValue.text, cellStyle.Font, myPenText, cellBounds, drawFormat)
+                                g.DrawString(newValue.text, cellStyle.Font, myBrushText, cellBounds, drawFormat)
                             End If
                         End If
 
-                        g.DrawString(iPct.ToString + " %", cellStyle.Font, myPenText, cellBounds, percClientSF)
+                        g.DrawString(iPct.ToString + " %", cellStyle.Font, myBrushText, cellBounds, percClientSF)
                         lg1.Dispose()
                         boldFont.Dispose()
                         percClientSF.Dispose()
@@ -454,11 +432,11 @@ Partial Public Class frmExportProgress
                         If Not Me.DataGridView.CurrentCell Is Nothing AndAlso Me.DataGridView.CurrentCell.RowIndex = rowIndex Then
                             g.DrawString(iPct.ToString + " %", cellStyle.Font, New SolidBrush(cellStyle.SelectionForeColor), cellBounds.X + 6, cellBounds.Y + 2)
                         Else
-                            g.DrawString(iPct.ToString + " %", cellStyle.Font, myPenText, cellBounds.X + 6, cellBounds.Y + 2)
+                            g.DrawString(iPct.ToString + " %", cellStyle.Font, myBrushText, cellBounds.X + 6, cellBounds.Y + 2)
                         End If
                     End If
-                    myPen.Dispose()
-                    myPenText.Dispose()
+                    myBrush.Dispose()
+                    myBrushText.Dispose()
                 End If
             End If
         End Sub

@@ -135,7 +135,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ListView1_ItemMouseHover(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ListViewItemMouseHoverEventArgs) Handles LV_Profiles.ItemMouseHover
+    Private Sub LV_Profiles_ItemMouseHover(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ListViewItemMouseHoverEventArgs) Handles LV_Profiles.ItemMouseHover
         'Remember text for the tooltip
         m_tooltiptext = e.Item.ToolTipText
 
@@ -433,20 +433,20 @@ Public Class frmSaveWizard
             Dim strHeaderRule = "Rule:"
 
             ' Tooltips use the monospaced Courier New font, so padding every header to the same
-            ' width lines the values up. The longest header has 31 characters, so i is 34.
-            Dim i As Integer = Math.Max(strHeaderRule.Length(), Math.Max(strHeaderFormat.Length(), Math.Max(strHeaderPath.Length(), strHeaderUseRule.Length()))) + 3
-            strHeaderFormat = strHeaderFormat.PadRight(i)
-            strHeaderPath = strHeaderPath.PadRight(i)
-            strHeaderUseRule = strHeaderUseRule.PadRight(i)
-            strHeaderRule = strHeaderRule.PadRight(i)
+            ' width lines the values up. The longest header has 31 characters, so iHeaderWidth is 34.
+            Dim iHeaderWidth As Integer = Math.Max(strHeaderRule.Length(), Math.Max(strHeaderFormat.Length(), Math.Max(strHeaderPath.Length(), strHeaderUseRule.Length()))) + 3
+            strHeaderFormat = strHeaderFormat.PadRight(iHeaderWidth)
+            strHeaderPath = strHeaderPath.PadRight(iHeaderWidth)
+            strHeaderUseRule = strHeaderUseRule.PadRight(iHeaderWidth)
+            strHeaderRule = strHeaderRule.PadRight(iHeaderWidth)
 
             ' No case matches an out-of-range value, so the item keeps image 0, which is the blank
             ' icon.
             Select Case IData.exportFormat
-                Case eExportFormat.Jpg : strHeaderFormat = strHeaderFormat.PadRight(i) & "JPG" : item.ImageIndex = 1
-                Case eExportFormat.Tif : strHeaderFormat = strHeaderFormat.PadRight(i) & "Tif" : item.ImageIndex = 2
-                Case eExportFormat.Pdf : strHeaderFormat = strHeaderFormat.PadRight(i) & "Pdf" : item.ImageIndex = 3
-                Case eExportFormat.PdfPlus : strHeaderFormat = strHeaderFormat.PadRight(i) & "PdfPlus" : item.ImageIndex = 4
+                Case eExportFormat.Jpg : strHeaderFormat = strHeaderFormat.PadRight(iHeaderWidth) & "JPG" : item.ImageIndex = 1
+                Case eExportFormat.Tif : strHeaderFormat = strHeaderFormat.PadRight(iHeaderWidth) & "Tif" : item.ImageIndex = 2
+                Case eExportFormat.Pdf : strHeaderFormat = strHeaderFormat.PadRight(iHeaderWidth) & "Pdf" : item.ImageIndex = 3
+                Case eExportFormat.PdfPlus : strHeaderFormat = strHeaderFormat.PadRight(iHeaderWidth) & "PdfPlus" : item.ImageIndex = 4
             End Select
             strTooltip = strTooltip & strHeaderFormat & vbNewLine
             strTooltip = strTooltip & strHeaderPath & IData.strTargetDir & vbNewLine
@@ -592,7 +592,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_Go.Click
+    Private Sub Button_Go_Click(sender As Object, e As EventArgs) Handles Button_Go.Click
         'Export
         Dim aExportItemData As itemData
 
@@ -628,7 +628,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_SaveProfile.Click
+    Private Sub Button_SaveProfile_Click(sender As Object, e As EventArgs) Handles Button_SaveProfile.Click
         'Save current Profile
         Dim strProfilename As String = InputBox(m_strLng_InputBox_EnterProfileName_Text, m_strLng_InputBox_ProfileName_Title_Text, m_strLng_InputBox_ProfileDefault_Text)
         ' InputBox returns "" when cancelled; nothing is saved then.
@@ -658,7 +658,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ListView1_MouseClick(sender As Object, e As MouseEventArgs) Handles LV_Profiles.MouseClick
+    Private Sub LV_Profiles_MouseClick(sender As Object, e As MouseEventArgs) Handles LV_Profiles.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If LV_Profiles.SelectedItems.Count = 1 Then
                 Dim item As ListViewItem
@@ -694,7 +694,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LV_Profiles.SelectedIndexChanged
+    Private Sub LV_Profiles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LV_Profiles.SelectedIndexChanged
         ' MultiSelect is off, so the count is 0 or 1.
         If LV_Profiles.SelectedIndices.Count = 1 Then
             If Not Button_RemoveProfile.Enabled Then
@@ -711,7 +711,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button_RemoveProfile.Click
+    Private Sub Button_RemoveProfile_Click(sender As Object, e As EventArgs) Handles Button_RemoveProfile.Click
         Dim oldCursor As Cursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
         If LV_Profiles.SelectedIndices.Count = 1 Then
@@ -951,9 +951,8 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button_Step1.Click
+    Private Sub Button_Step1_Click(sender As Object, e As EventArgs) Handles Button_Step1.Click
         'Select directory
-        Dim strPath As String = ""
         Dim dlg As New System.Windows.Forms.FolderBrowserDialog
         dlg.ShowNewFolderButton = True
         dlg.Description = "Choose your target folder"
@@ -1120,7 +1119,7 @@ Public Class frmSaveWizard
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Button_MinMaxProfiles_Click_1(sender As Object, e As EventArgs) Handles Button_MinMaxProfiles.Click
+    Private Sub Button_MinMaxProfiles_Click(sender As Object, e As EventArgs) Handles Button_MinMaxProfiles.Click
         ' The current state is read from the button text, so these texts must match what
         ' MinimizeProfiles and MaximizeProfiles set.
         If Button_MinMaxProfiles.Text = ">>|" Then

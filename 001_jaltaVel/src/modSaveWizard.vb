@@ -151,8 +151,7 @@ Module modSaveWizard
         Dim strRV As String
         If TypeOf My.User.CurrentPrincipal Is System.Security.Principal.WindowsPrincipal Then
             Dim parts() As String = Split(My.User.Name, "\")
-            Dim UserName As String = parts(1)
-            strRV = UserName
+            strRV = parts(1)
         Else
             strRV = My.User.Name
         End If
