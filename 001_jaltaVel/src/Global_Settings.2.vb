@@ -10,7 +10,7 @@ Partial Public Class Global_Settings
     ''' by the user or by code. If the value set at startup equals the current one, the label keeps
     ''' whatever text it already had.
     ''' </summary>
-    Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextureCountTrackBar1.ValueChanged
+    Private Sub TextureCountTrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextureCountTrackBar1.ValueChanged
         ' Option Strict Off lets the Integer value be assigned to Text by implicit conversion, so
         ' a value of 8 shows as "8". With Option Strict On this line would not compile without an
         ' explicit conversion.

@@ -255,18 +255,17 @@ Partial Public Class Global_Settings
 
     Private Sub Load3DSettings()
         Try 'Textures
-            Dim nTextureCount As String = ""
-            RaiseEvent GetGlobalSetting("Base|MaxTextureCount", nTextureCount)
+            Dim strTextureCount As String = ""
+            RaiseEvent GetGlobalSetting("Base|MaxTextureCount", strTextureCount)
             ' An empty or non-numeric value throws in CDbl, and a value outside the trackbar range
             ' throws on assignment. Both are swallowed and leave the designer default. A negative
             ' value also keeps the default.
-            If CDbl(nTextureCount) >= 0 Then Me.TextureCountTrackBar1.Value = CInt(nTextureCount)
+            If CDbl(strTextureCount) >= 0 Then Me.TextureCountTrackBar1.Value = CInt(strTextureCount)
         Catch ex As Exception
         End Try
 
         'hotfolder path
         Dim strHotFolderPath As String = ""
-        strHotFolderPath = ""
         RaiseEvent GetGlobalSetting("HotFolder|Path", strHotFolderPath)
         ' The stored hot folder path is pushed to the listener on every load, even when it is
         ' empty.
@@ -332,15 +331,13 @@ Partial Public Class Global_Settings
         Dim MyColorPicker As ColorDialog
         MyColorPicker = New ColorDialog
 
-        Dim bkColor As Color
         ' Cancelling raises no event, so the colour stays unchanged. The preset buttons send their
         ' own BackColor, so the palette is set in the designer.
         Dim dlgResult As DialogResult = MyColorPicker.ShowDialog()
         MyColorPicker.Dispose()
         If dlgResult <> DialogResult.OK Then Exit Sub
 
-        bkColor = MyColorPicker.Color
-        RaiseEvent SetBkColor(bkColor)
+        RaiseEvent SetBkColor(MyColorPicker.Color)
     End Sub
 
     Private Sub ButtonColour1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonColour1.Click
@@ -381,7 +378,7 @@ Partial Public Class Global_Settings
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HotFolderSelectBtn.Click
+    Private Sub HotFolderSelectBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HotFolderSelectBtn.Click
         Using f As New System.Windows.Forms.FolderBrowserDialog
 
             ' The dialog result is not checked. A cancelled new dialog leaves SelectedPath empty,
@@ -466,7 +463,7 @@ Partial Public Class Global_Settings
         RaiseEvent SetGlobalSetting("Base|FpsMode", "1")
     End Sub
 
-    Private Sub RadioPerformanceHight_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioPerformanceHigh.CheckedChanged
+    Private Sub RadioPerformanceHigh_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioPerformanceHigh.CheckedChanged
         RaiseEvent SendValueChangeCmd("FpsMs", "2")
         RaiseEvent SetGlobalSetting("Base|FpsMode", "2")
     End Sub

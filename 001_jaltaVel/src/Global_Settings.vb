@@ -1,6 +1,6 @@
 Option Strict On
 Option Explicit On
-Imports WindowsPointerApiWrapper
+Imports WindowsPointer
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
