@@ -328,16 +328,13 @@ Partial Public Class Global_Settings
 
     End Sub
     Private Sub ButtonColourPicker_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonColourPicker.Click
-        Dim MyColorPicker As ColorDialog
-        MyColorPicker = New ColorDialog
-
         ' Cancelling raises no event, so the colour stays unchanged. The preset buttons send their
         ' own BackColor, so the palette is set in the designer.
-        Dim dlgResult As DialogResult = MyColorPicker.ShowDialog()
-        MyColorPicker.Dispose()
-        If dlgResult <> DialogResult.OK Then Exit Sub
+        Using MyColorPicker As New ColorDialog
+            If MyColorPicker.ShowDialog() <> DialogResult.OK Then Exit Sub
 
-        RaiseEvent SetBkColor(MyColorPicker.Color)
+            RaiseEvent SetBkColor(MyColorPicker.Color)
+        End Using
     End Sub
 
     Private Sub ButtonColour1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonColour1.Click
