@@ -250,7 +250,8 @@ Public Class CamControl
 
     Public Function GetPrescanImage(ByVal iType As Integer, ByRef iWidth As Integer, ByRef iHeight As Integer) As Integer
         Log("GetPrescanImage", iType)
-        iWidth = Field(mDPI).Width : iHeight = Field(mDPI).Height
+        Dim s As Size = Field(mDPI)
+        iWidth = s.Width : iHeight = s.Height
         Return 0
     End Function
 
